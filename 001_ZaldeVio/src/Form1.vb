@@ -1,0 +1,6 @@
+''' <summary>
+''' Only the designer's spreadsheet grid; no behaviour of its own.
+''' </summary>
+Public Class Form1
+
+End Class
