@@ -1,4 +1,5 @@
 Public Class ClockTC
+    Private Delegate Sub MyDelegate()
     Private WithEvents mPLC As PLCTC
     Private mCurrentMemory As Integer
     Private mMachineDate As Date

@@ -165,6 +165,7 @@ Public Module Common
     ''' as text in the current culture's short format.
     ''' </summary>
     Public Sub AddDownloadedPattern(Program As String, Name As String, dDate As Date)
+        OpenPatternsDataset()
         Dim row As dsPatterns.dtPatternsRow = PatternsDataset.dtPatterns.NewdtPatternsRow
 
         row.Programs = Program
@@ -197,6 +198,13 @@ Public Module Common
 
     Enum HelpSelection
         ConnectBlue
+    End Enum
+
+    ''' <summary>
+    ''' Balloon time-outs, in seconds.
+    ''' </summary>
+    Enum Delay
+        Slow = 5
     End Enum
 
 #Region "Error messages"

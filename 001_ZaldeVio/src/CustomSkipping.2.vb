@@ -468,14 +468,14 @@ Partial Public Class CustomSkipping
 
     End Sub
 
-    Private Function ReadStep7DM(ByVal Dir As Direction) As String()
+    Private Function ReadStep7DM(ByVal Dir As PLCTC.MemoryType) As String()
 
         Select Case Dir
-            Case Direction.DM
+            Case PLCTC.MemoryType.DM
 
-            Case Direction.HR
+            Case PLCTC.MemoryType.HR
 
-            Case Direction.IR
+            Case PLCTC.MemoryType.IR
 
         End Select
 

@@ -8,8 +8,8 @@ Partial Public Class CustomSkipping
     ''' There is one dataset per direction, and each is bound to its own grid. The buttons always
     ''' pass a grid together with its matching dataset.
     ''' </summary>
-    Private dsLeftToRight As DataSet
-    Private dsRightToLeft As DataSet
+    Private dsLeftToRight As New DataSet
+    Private dsRightToLeft As New DataSet
 
     Friend WithEvents btnSkip1Pair As DevExpress.XtraEditors.LabelControl
     Friend WithEvents btnSkip1Lane As DevExpress.XtraEditors.LabelControl

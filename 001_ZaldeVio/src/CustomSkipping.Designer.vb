@@ -1,5 +1,21 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class CustomSkipping
     Inherits System.Windows.Forms.UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -1215,4 +1231,37 @@ Partial Class CustomSkipping
         Me.ResumeLayout(False)
 
     End Sub
+    Friend WithEvents Header As ZaldeVio.Header
+    Friend WithEvents Help1 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents Help2 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents Help3 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents btnCloseHelp As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnHelp As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnMinus1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnMinus10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnMinus10All As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnMinus1All As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnMinusSkip As NineRays.Windows.Forms.Magnetic.ShapeButton
+    Friend WithEvents btnNext As NineRays.Windows.Forms.Magnetic.ShapeButton
+    Friend WithEvents btnPlus1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnPlus10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnPlus10All As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnPlus1All As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnPlusSkip As NineRays.Windows.Forms.Magnetic.ShapeButton
+    Friend WithEvents btnPrevious As NineRays.Windows.Forms.Magnetic.ShapeButton
+    Friend WithEvents lblEndLane As Label
+    Friend WithEvents lblHelp2 As Label
+    Friend WithEvents lblHelp3 As Label
+    Friend WithEvents lblLaneTo As Label
+    Friend WithEvents lblLaneTo2 As Label
+    Friend WithEvents lblNumberOfLanesInCenter As Label
+    Friend WithEvents lblNumberOfLanesInSkipPattern As Label
+    Friend WithEvents lblStartLane As Label
+    Friend WithEvents lblStep7 As Label
+    Friend WithEvents lblStep7Value As Label
+    Friend WithEvents lblStep7ValueCent As Label
+    Friend WithEvents lblStep7ValueInches As Label
 End Class

@@ -41,6 +41,8 @@ Partial Public Class CustomSkipping
     Private WithEvents mOmron As FINSHostLinkCom
     Dim Lanes As Integer
     Dim Step7() As String
+    Dim GridProperty(200) As String
+    Dim arrCnt As Integer
     Dim Write_RightToLeft As Boolean
 
     Dim posX, posY As Integer

@@ -48,7 +48,7 @@ Public Class ReadWriteAllPatterns
 
     Private Sub DisplayMachine()
         Dim idx As Integer = My.Settings.MachineIndex
-        GetMachine(idx)
+        MachineFunctions.GetMachine(idx)
         Dim machine As Integer = idx
         lblMachine.Text = EnumToMachineAndModelString(machine)
 
@@ -172,7 +172,7 @@ Public Class ReadWriteAllPatterns
             Thread.Sleep(200)
         End If
 
-        mSender = New ManageAllPatterns.PatternReadWrite(Comport, My.Settings.Com, My.Settings.MachineIndex)
+        mSender = New ManageAllPatterns.PatternReadWrite(Comport, My.Settings.DefaultMicroliters, My.Settings.MachineIndex)
         LoadPatternArray(1)
         P = New ManageAllPatterns.Pattern
         P.OpenPatternFromFile(PatternArray)

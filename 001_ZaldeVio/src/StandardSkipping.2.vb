@@ -194,6 +194,44 @@ Partial Public Class StandardSkipping
         pnHelp.Width = 0
     End Sub
 
+    Private Sub btnDirection_Click(sender As Object, e As EventArgs) Handles btnLeftToRight.Click, btnRightToLeft.Click
+        ' The chosen direction turns yellow and shows its grid; Read, Open and Delete follow it.
+        Dim LR As Boolean = sender Is btnLeftToRight
+        Dim grd As FpSpread = If(LR, grdLeftToRight, grdRightToLeft)
+        btnLeftToRight.BackColor = If(LR, Color.LightYellow, Color.Transparent)
+        btnLeftToRight.ForeColor = If(LR, Color.Black, Color.White)
+        btnRightToLeft.BackColor = If(LR, Color.Transparent, Color.LightYellow)
+        btnRightToLeft.ForeColor = If(LR, Color.White, Color.Black)
+        mnuReadLeftToRight.Enabled = LR
+        mnuReadRightToLeft.Enabled = Not LR
+        mnuOpenLeftToRightFile.Enabled = LR
+        mnuOpenRightToLeftFile.Enabled = Not LR
+        mnuDeleteLeftToRight.Enabled = LR
+        mnuDeleteRightToLeft.Enabled = Not LR
+        For Each lbl As Label In New Label() {lblStep1, lblStep2, lblStep7, lblStep8, lblStep1Value, lblStep2Value, lblStep7Value, lblStep8Value}
+            lbl.BackColor = Color.Transparent
+            lbl.ForeColor = Color.White
+        Next
+        btnMinus1.Enabled = False
+        btnMinus10.Enabled = False
+        btnPlus1.Enabled = False
+        btnPlus10.Enabled = False
+        ' Send and Save only once this direction has values, read or opened.
+        Dim HasValues As Boolean = grd.ActiveSheet.GetText(0, 1) <> ""
+        mnuSendLeftToRight.Enabled = LR And HasValues
+        mnuSendRightToLeft.Enabled = Not LR And HasValues
+        mnuSaveLeftToRight.Enabled = LR And HasValues
+        mnuSaveRightToLeft.Enabled = Not LR And HasValues
+        If HasValues Then
+            grd.ActiveSheet.ActiveRowIndex = 0
+            SelectRow(0, grd)
+            SetValuesFromGrid(grd)
+        End If
+        grdLeftToRight.Visible = LR
+        grdRightToLeft.Visible = Not LR
+        ChangeScreen()
+    End Sub
+
     ''' <summary>
     ''' Reapplies the 1.35 grid zoom only while maximized and leaves the zoom alone otherwise.
     ''' </summary>

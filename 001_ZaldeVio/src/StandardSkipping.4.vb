@@ -427,7 +427,7 @@ Partial Public Class StandardSkipping
 
         End Try
     End Sub
-    Private Sub SaveLeftToRight()
+    Private Sub SaveLeftToRight() Handles mnuSaveLeftToRight.Click
         Dim sb As New SaveBox(True, False)
         sb.ShowDialog()
         ' An empty FileName means the save box was cancelled, so nothing is written.
@@ -440,7 +440,7 @@ Partial Public Class StandardSkipping
             dsLeftToRight.WriteXml(AppPath() & "LaneToLaneLR\" & filename)
         End If
     End Sub
-    Private Sub SaveRightToLeft()
+    Private Sub SaveRightToLeft() Handles mnuSaveRightToLeft.Click
         Dim sb As New SaveBox(False, False)
         sb.ShowDialog()
         If sb.FileName <> "" Then

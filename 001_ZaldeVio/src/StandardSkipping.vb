@@ -83,6 +83,9 @@ Partial Public Class StandardSkipping
 
     Dim btnMinus10Clicked As Boolean = False
 
+    Public Delegate Sub ReadDoneEventHandler(ByVal Address As String)
+    Public Delegate Sub WriteDoneEventHandler(ByVal Address As String)
+    Public Delegate Sub LoadCompletedEventHandler()
     Public Event LoadCompleted As LoadCompletedEventHandler
     Public Event ReadDone As ReadDoneEventHandler
     Public Event WriteDone As WriteDoneEventHandler

@@ -46,7 +46,7 @@ Public Class SystemSettings
 
   Private Sub CloseBox_Click(sender As Object, e As EventArgs) Handles Header.ExitRequest
     KillOmron()
-    Common.CloseBradatix()
+    Common.CloseKosi()
   End Sub
 
   Private Sub MaxBox_Click(sender As Object, e As EventArgs) Handles Header.MaximizeRequest

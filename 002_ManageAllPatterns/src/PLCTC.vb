@@ -574,7 +574,7 @@ End Sub
 
         Try
             Dim ByteCount = SerialPort.BytesToRead
-            If mAction = CurrentAction.Reading Then
+            If mAction <> CurrentAction.None Then
                 If SerialPort.BytesToRead() > 0 Then
                     ' Reads byte by byte until "*" followed by CR, so one event can wait for bytes
                     ' from later arrivals.

@@ -335,10 +335,10 @@ Public Class PatternReadWrite
         mSRSpeedDM = 3245 + ((mSlot - 1) * 30)
         mSRFootageDM = 2225 + ((mSlot - 1) * 30)
 
-        Dim tempName As String = mPattern.Name
+        Dim tempName As String = mPattern.Pattern
         tempName = tempName.Replace(".", " ")
-        mPattern.Name = tempName
-        WrtitePatternName(mPatternName.ToString, mPattern.Name)
+        mPattern.Pattern = tempName
+        WrtitePatternName(mPatternName.ToString, mPattern.Pattern)
 
     End Sub
 
@@ -889,7 +889,7 @@ Public Class PatternReadWrite
         Dim Val As Integer
         Dim FVal As Single
         PatternVals(0) = mPattern.ID.ToString
-        PatternVals(1) = mPattern.Name
+        PatternVals(1) = mPattern.Pattern
         PatternVals(2) = mPattern.Notes
         Val = mPattern.CleanOilBoth
         PatternVals(3) = Val.ToString
@@ -1083,7 +1083,7 @@ Public Class PatternReadWrite
                 PatNameLen = PatName.Length
             Loop
             Dim NewPatName As String = Common.CheckForLettersNumberSpaces(PatName)
-            mPattern.Name = NewPatName
+            mPattern.Pattern = NewPatName
         ElseIf Address = mInitialSettingsToReadWrite Then
             mPattern.StartBrush = values(0)
             mPattern.Travel = values(1)

@@ -131,13 +131,14 @@ Public Class PatternLoadScreens
 
             Me.List.Add(New LoadScreen(mDirection, mPattern))
 
-            ' The first reverse row is always boards 2 to 38 with zero loads; only speed comes
-            ' from the arguments, and end footage keeps the value the new LoadScreen starts with.
+            ' The first reverse row is always boards 2 to 38 with zero loads; only speed and end
+            ' footage come from the arguments.
             If Me.List.Count = 1 Then
                 Me.Item(Count - 1).Start = 2
                 Me.Item(Count - 1).Stop = 38
                 Me.Item(Count - 1).Loads = 0
                 Me.Item(Count - 1).Speed = speed
+                Me.Item(Count - 1).EndFootage = ef
             Else
                 Me.Item(Count - 1).Start = startBoard
                 Me.Item(Count - 1).Stop = stopBoard

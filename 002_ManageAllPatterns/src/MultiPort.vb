@@ -60,7 +60,7 @@ Public Class MultiPort
     ''' <summary>
     ''' Closes the port connection, disposes the internal stream object and the Port.
     ''' </summary>
-    Friend Sub Close()
+    Public Sub Close()
         If SerialPort IsNot Nothing Then SerialPort.Close()
         If tcpClient IsNot Nothing Then tcpClient.Close()
     End Sub
@@ -68,7 +68,7 @@ Public Class MultiPort
     ''' <summary>
     ''' Opens a port connection.
     ''' </summary>
-    Friend Sub Open()
+    Public Sub Open()
         If SerialPort IsNot Nothing Then SerialPort.Open()
         If tcpClient IsNot Nothing Then
             tcpClient.Connect(hostname, 5000)
@@ -77,7 +77,7 @@ Public Class MultiPort
         End If
     End Sub
 
-    Friend Function IsOpen() As Boolean
+    Public Function IsOpen() As Boolean
         If SerialPort IsNot Nothing Then
             Return SerialPort.IsOpen()
         ElseIf tcpClient IsNot Nothing Then
@@ -93,7 +93,7 @@ Public Class MultiPort
         Console.WriteLine("WRITE DONE")
     End Sub
 
-    Friend Function ReadByte() As Int32
+    Public Function ReadByte() As Int32
         If SerialPort IsNot Nothing Then
             Return SerialPort.ReadByte()
         ElseIf sb IsNot Nothing Then
@@ -107,7 +107,7 @@ Public Class MultiPort
     ''' <summary>
     ''' Discards the contents of the serial port's internal buffer.
     ''' </summary>
-    Friend Sub DiscardInBuffer()
+    Public Sub DiscardInBuffer()
         If SerialPort IsNot Nothing Then SerialPort.DiscardInBuffer()
         If sb IsNot Nothing Then sb.Clear()
     End Sub
