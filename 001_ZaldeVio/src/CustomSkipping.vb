@@ -63,7 +63,7 @@ Partial Public Class CustomSkipping
     End Sub
 
     Private Sub CloseBox_Click(sender As Object, e As EventArgs) Handles Header.ExitRequest
-        CloseBradatix()
+        CloseKosi()
     End Sub
 
     Private Sub MaxBox_Click(sender As Object, e As EventArgs) Handles Header.MaximizeRequest

@@ -31,7 +31,7 @@ Public Class GlbalLaneToLaneAdjustments
     End Sub
 
     Private Sub CloseBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Header.ExitRequest
-        CloseBradatix()
+        CloseKosi()
     End Sub
 
     Private Sub MaxBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Header.MaximizeRequest

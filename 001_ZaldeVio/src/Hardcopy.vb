@@ -23,29 +23,20 @@ End Class
 Public Class Hardcopy
 
     ''' <summary>
-    ''' Copies what is on screen through the window DC, so non-client parts such as borders are
+    ''' Copies what is on screen from the control's outer corner, so non-client parts such as borders are
     ''' included and covered areas are not the control's own pixels. The caller disposes the bitmap.
     ''' </summary>
     Public Shared Function CreateBitmap(ByVal Control As System.Windows.Forms.Control) As Bitmap
         Dim Bmp As Bitmap
         Dim Gfx As System.Drawing.Graphics
-        Dim DC As IntPtr
-        Dim wDC As Integer
-        Dim hWnd As Integer
 
-        hWnd = Control.Handle.ToInt32()
         Bmp = New Bitmap(Control.Width, Control.Height)
         Gfx = System.Drawing.Graphics.FromImage(Bmp)
-        wDC = Win32.GetWindowDC(hWnd)
 
-        ' The Graphics is locked while its HDC is held, so ReleaseHdc must come before the bitmap
-        ' is used.
-        DC = Gfx.GetHdc()
-        Win32.BitBlt(DC.ToInt32(), 0, 0, _
-           Control.Width, Control.Height, wDC, 0, 0, _
-           Win32.SRCCOPY)
-        Gfx.ReleaseHdc(DC)
-        Win32.ReleaseDC(hWnd, wDC)
+        ' The screen copy (not DrawToBitmap, which leaves out child controls under Mono) starts at
+        ' the control's outer corner, so borders are included as before.
+        Gfx.CopyFromScreen(Control.Parent.PointToScreen(Control.Location), Point.Empty, Control.Size)
+        Gfx.Dispose()
 
         Return Bmp
     End Function

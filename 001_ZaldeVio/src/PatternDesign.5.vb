@@ -126,11 +126,11 @@ Partial Public Class PatternDesign
             ' Save and Save As take the name typed in the file menu before writing.
             Case Common.FileSelectionEnum.SavePattern
                 lblPatternName.Text = fm.ThisPatternName
-                mPattern.PatternName = fm.ThisPatternName
+                mPattern.Pattern = fm.ThisPatternName
                 SavePattern(True)
             Case Common.FileSelectionEnum.SaveAsPattern
                 lblPatternName.Text = fm.ThisPatternName
-                mPattern.PatternName = fm.ThisPatternName
+                mPattern.Pattern = fm.ThisPatternName
                 SavePatternAs()
             Case Common.FileSelectionEnum.DeletePattern
                 DeletePattern()
@@ -138,7 +138,7 @@ Partial Public Class PatternDesign
     End Sub
 
     Private Sub DeletePattern()
-        mPattern.PatternName = lblPatternName.Text
+        mPattern.Pattern = lblPatternName.Text
         ' Validate returns error text, and an empty string means the pattern is complete. Only
         ' complete patterns can be deleted.
         If mPattern.Validate = "" Then
@@ -175,7 +175,7 @@ Partial Public Class PatternDesign
     ''' Starts a blank pattern, with the default system settings bound to the settings grid.
     ''' </summary>
     Private Sub NewPattern()
-        mPattern = New Pattern
+        mPattern = New Jalmeria.Pattern
         Dim dtSettings As DataTable
         dtSettings = mPattern.GetPatternDefaultSystemSettings
         ' The defaults must be bound before they are read back from column 1 below.
@@ -188,7 +188,7 @@ Partial Public Class PatternDesign
         If TmpPatternName <> "" Then
             lblPatternName.Text = TmpPatternName
             With mPattern
-                .PatternName = TmpPatternName
+                .Pattern = TmpPatternName
                 ' Settings grid rows 0-3 hold FVPB, Travel, StartBrush and DropBrushInReverse.
                 ' Reverse travel always starts at 0.
                 .FVPB = grdSettings.ActiveSheet.GetText(0, 1)
@@ -196,6 +196,7 @@ Partial Public Class PatternDesign
                 .RTravel = 0
                 .StartBrush = grdSettings.ActiveSheet.GetText(2, 1)
                 .DropBrushInReverse = grdSettings.ActiveSheet.GetText(3, 1)
+                .AdvanceBufferDrop = .DropBrushInReverse
             End With
             SetGrid(fpForward, mPattern.GetLoadScreen(MachineFunctions.Direction.Forward))
             SetGrid(fpReverse, mPattern.GetLoadScreen(MachineFunctions.Direction.Reverse))
@@ -213,7 +214,7 @@ Partial Public Class PatternDesign
     ''' </summary>
     Private Sub NewPattern(ByVal PatternName As String)
 
-        mPattern = New Pattern
+        mPattern = New Jalmeria.Pattern
         Dim dtSettings As DataTable
         dtSettings = mPattern.GetPatternDefaultSystemSettings
         grdSettings.Sheets(0).DataSource = dtSettings
@@ -223,12 +224,13 @@ Partial Public Class PatternDesign
         If TmpPatternName <> "" Then
             lblPatternName.Text = TmpPatternName
             With mPattern
-                .PatternName = TmpPatternName
+                .Pattern = TmpPatternName
                 .FVPB = grdSettings.ActiveSheet.GetText(0, 1)
                 .Travel = grdSettings.ActiveSheet.GetText(1, 1)
                 .RTravel = 0
                 .StartBrush = grdSettings.ActiveSheet.GetText(2, 1)
                 .DropBrushInReverse = grdSettings.ActiveSheet.GetText(3, 1)
+                .AdvanceBufferDrop = .DropBrushInReverse
             End With
             SetGrid(fpForward, mPattern.GetLoadScreen(MachineFunctions.Direction.Forward))
             SetGrid(fpReverse, mPattern.GetLoadScreen(MachineFunctions.Direction.Reverse))
@@ -251,7 +253,7 @@ Partial Public Class PatternDesign
 
         Dim basename As String
         Dim extension As String
-        Dim firstBackSlash As Integer = FilePath.LastIndexOf("\") + 1
+        Dim firstBackSlash As Integer = FilePath.LastIndexOfAny({"\"c, "/"c}) + 1
         Dim lastdot As Integer = FilePath.LastIndexOf(".") + 1
         extension = FilePath.Substring(lastdot)
 
@@ -294,7 +296,7 @@ Partial Public Class PatternDesign
                     IL_file = New IO.FileInfo(SaveDialog.FileName)
                     ' The pattern name is taken from the chosen file name, not from the label, so
                     ' the two match after saving.
-                    mPattern.PatternName = GetOnlyPatternNameFromFilePath(SaveDialog.FileName)
+                    mPattern.Pattern = GetOnlyPatternNameFromFilePath(SaveDialog.FileName)
                     mPattern.SaveAsTC(Trim(SaveDialog.FileName))
                     mChanged = False
                     ' The chosen folder and file are remembered, so the next dialog opens there
@@ -303,8 +305,8 @@ Partial Public Class PatternDesign
                     My.Settings.LastPatternOpened = SaveDialog.FileName
                     My.Settings.Save()
                     Common.doBalloon("Pattern Saved", 3)
-                    lblPatternName.Text = mPattern.PatternName
-                    lblPatternName.Text = mPattern.PatternName
+                    lblPatternName.Text = mPattern.Pattern
+                    lblPatternName.Text = mPattern.Pattern
                 Catch ex As Exception
                     Common.doBalloon("Pattern couldn't be saved", 3)
                 End Try
@@ -354,11 +356,11 @@ Partial Public Class PatternDesign
                         Dim ILFile As New FileInfo(SaveDialog.FileName)
                         ' Only the Preloaded folder itself is matched, case-insensitively, against
                         ' the application path.
-                        If ILFile.DirectoryName.ToUpper = Common.AppPath.ToUpper & "PRELOADED" Then
+                        If ILFile.DirectoryName.ToUpper.Replace("\", "/") = (Common.AppPath.ToUpper & "PRELOADED").Replace("\", "/") Then
                             Common.doBalloon("Patterns can't be saved in the Preloaded Patterns folder", 3)
                             Return False
                         End If
-                        mPattern.SaveAsTC(Trim(GetOnlyPatternNameFromFilePath(SaveDialog.FileName)))
+                        mPattern.SaveAsTC(Trim(SaveDialog.FileName))
                         mChanged = False
                         My.Settings.LastPatternOpened = SaveDialog.FileName
                         My.Settings.Save()
@@ -428,6 +430,8 @@ Partial Public Class PatternDesign
         mWait.Start()
 
         mSender.OmronReadPattern(slot)
+        ' The driver is synchronous (AsyncMode False), so a read that stopped short leaves the wait up.
+        If mWait.IsAlive Then mWait.Abort()
 
     End Sub
 
@@ -446,7 +450,7 @@ Partial Public Class PatternDesign
     Private Sub SendPattern(ByVal Slot As Integer)
 
         Dim ans As DialogResult
-        ans = Common.DoPatternQuestionBalloon("Send " & Trim(mPattern.PatternName), "OK", Slot)
+        ans = Common.DoPatternQuestionBalloon("Send " & Trim(mPattern.Pattern), "OK", Slot)
         If ans = Windows.Forms.DialogResult.No Then
             'if no, then return, do nothing at all
             Exit Sub
@@ -457,9 +461,9 @@ Partial Public Class PatternDesign
         If validate = "" Then
             'send pattern to machine
             PopulatePatternArrays()
-            mSender.OmronWritePattern(Slot, mPattern)
-            ' The slot is recorded only after the write call returns.
+            ' The slot is recorded before the write, since PatternSent reads it.
             Common.DownloadSlot = Slot.ToString
+            mSender.OmronWritePattern(Slot, mPattern)
         Else
             Common.doBalloon("Pattern Error", -1)
         End If
@@ -498,7 +502,7 @@ Partial Public Class PatternDesign
         ' The port name has to be set before mSender is built on mOmron below.
         mOmron.PortName = My.Settings.Com
 
-        mPattern = New Pattern
+        mPattern = New Jalmeria.Pattern
         ' On Windows XP (NT 5.1) the last pattern is not opened automatically, and the screen
         ' starts with an empty Pattern.
         If GetIfXP_OSVersion() = False Then
@@ -614,7 +618,7 @@ Partial Public Class PatternDesign
 
         ' XlsIO SetValue takes a 1-based row then column, matching the cell layout of the
         ' template.
-        Sheet.SetValue(2, 3, mPattern.PatternName)
+        Sheet.SetValue(2, 3, mPattern.Pattern)
         Sheet.SetValue(4, 4, mPattern.Travel.ToString)
         Sheet.SetValue(4, 8, mPattern.DropBrushInReverse.ToString)
         Sheet.SetValue(4, 12, mPattern.FVPB.ToString & " ul")
@@ -682,7 +686,11 @@ Partial Public Class PatternDesign
         pdoc.Save(Common.AppPath & "Reports\MyReport.pdf")
 
         ' Opens the PDF with whatever program Windows has registered for it.
-        Process.Start(Common.AppPath & "Reports\MyReport.pdf")
+        Try
+            Process.Start(Common.AppPath & "Reports\MyReport.pdf")
+        Catch ex As Exception
+            Common.doBalloon("Report saved as " & Common.AppPath & "Reports\MyReport.pdf", 5)
+        End Try
 
 
     End Sub

@@ -26,7 +26,7 @@ Partial Public Class PatternDesign
         SetGrid(fpForward, mPattern.GetLoadScreen(MachineFunctions.Direction.Forward))
         SetGrid(fpReverse, mPattern.GetLoadScreen(MachineFunctions.Direction.Reverse))
         grdSettings.DataSource = mSender.GetPatternSystemSettingsOnRead()
-        lblPatternName.Text = mPattern.ce
+        lblPatternName.Text = mPattern.Pattern
         txtNotes.Text = mPattern.Notes
         PopulateCompositeGraph()
         Ratios()
@@ -37,7 +37,7 @@ Partial Public Class PatternDesign
     End Sub
 
 #Region "Grid Data Updating"
-    Private Delegate Sub After_grdSettings_CellClickEventHandler()
+    Public Delegate Sub After_grdSettings_CellClickEventHandler()
 
     ''' <summary>
     ''' The settings dialog opens on mouse-up and uses the row saved by the last CellClick, so a
@@ -135,7 +135,7 @@ Partial Public Class PatternDesign
 
     Private Sub mSender_GotPatternName(ByVal pattern As Kegel.Pattern, ByVal slot As Integer) Handles mSender.GotPatternName
         ' Only the name is taken from the read pattern; the rest of mPattern stays as it is.
-        mPattern.ce = pattern.ce
+        mPattern.Pattern = pattern.Pattern
     End Sub
 
     Private Sub txtNotes_TextChanged(sender As Object, e As EventArgs) Handles txtNotes.TextChanged
@@ -153,14 +153,15 @@ Partial Public Class PatternDesign
     End Sub
 #End Region
     Private Sub btnEmailPattern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEmailPattern.Click
-        ' The email opens only after a successful save, so it uses the saved file at mPatternPath.
+        ' The email opens only after a successful save, so it uses the saved file at mPattern.Path.
         If SavePattern(False) Then
-            Dim aEmailForm As New SendEmail(mPatternPath)
+            Dim aEmailForm As New SendEmail(mPattern.Path)
             aEmailForm.ShowDialog()
         End If
     End Sub
 
     Private Sub mSender_GotError(ByVal msg As String) Handles mSender.GotError
+        If mWait IsNot Nothing Then mWait.Abort()
         doBalloon(msg, 5)
     End Sub
 

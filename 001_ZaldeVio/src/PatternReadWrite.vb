@@ -265,9 +265,9 @@ Public Class PatternReadWrite
 
         ' Dots become spaces here and in the name writer, so the stored name matches what reaches
         ' the machine.
-        Dim Name As String = mPattern.ce
+        Dim Name As String = mPattern.Pattern
         Name = Name.Replace(".", " ")
-        mPattern.ce = Name
+        mPattern.Pattern = Name
 
 
         Try
@@ -401,6 +401,9 @@ Public Class PatternReadWrite
     End Sub
 
 #End Region
+    Private Sub mOmron_ComError(sender As Object, e As OmronDriver131.Common.PlcComErrorEventArgs) Handles mOmron.ComError
+        RaiseEvent GotError("No Connection To Lane Machine.")
+    End Sub
     Private Sub mOmron_ReadDone(sender As Object, e As OmronDriver131.Common.PlcComEventArgs) Handles mOmron.DataReceived
         Dim ini As String = e.PlcAddress.Remove(0, 1)
         Console.WriteLine("Initial at ReadDone ---------------------------------" & ini)
@@ -432,9 +435,9 @@ Public Class PatternReadWrite
 
         If n1 = mPatternName Then
             Dim x As System.Collections.ObjectModel.Collection(Of String) = e.Values
-            mPattern.ce = Common.GetPatternName(x)
+            mPattern.Pattern = Common.GetPatternName(x)
             ' A blank name also stops the chain, with only the balloon shown.
-            If Trim(mPattern.ce) = "" Then
+            If Trim(mPattern.Pattern) = "" Then
                 Common.doBalloon("Pattern Name is Blank, Match Kosi Thoughtware to Thoughtware in PLC", 5)
                 Exit Sub
             End If
@@ -543,7 +546,7 @@ Public Class PatternReadWrite
             If mAction = CurrentAction.Reading Then
                 mOmron.ReadAny("D" & mPatternName.ToString, 10)
             Else
-                WrtitePatternName("D" & mPatternName.ToString, mPattern.ce)
+                WrtitePatternName("D" & mPatternName.ToString, mPattern.Pattern)
             End If
 
         ElseIf intVal = mPatternName Then

@@ -17,7 +17,7 @@ Public Class WalkSettings
         mMain.LoadPage(mMain.States.StartPage)
     End Sub
     Private Sub CloseBox_Click(sender As Object, e As EventArgs) Handles Header.ExitRequest
-        CloseBradatix()
+        CloseKosi()
     End Sub
     Private Sub MaxBox_Click(sender As Object, e As EventArgs) Handles Header.MaximizeRequest
         If mMain.WindowState = FormWindowState.Maximized Then

@@ -23,7 +23,7 @@ Public Class PatternLoadScreens
         mPattern = pattern
     End Sub
 
-    Default Public ReadOnly Property Items(ByVal Index As Integer) As ZaldeVio.Jalmeria.LoadScreen
+    Default Public ReadOnly Property Item(ByVal Index As Integer) As ZaldeVio.Jalmeria.LoadScreen
         Get
             Return CType(List(Index), ZaldeVio.Jalmeria.LoadScreen)
         End Get

@@ -4,7 +4,7 @@ Namespace Jalmeria
 Public Class PatternNotes
     Inherits CollectionBase
 
-    Default Public ReadOnly Property Items(ByVal Index As Integer) As Note
+    Default Public ReadOnly Property Item(ByVal Index As Integer) As Note
         Get
             Return CType(List(Index), Note)
         End Get
@@ -14,7 +14,7 @@ Public Class PatternNotes
     ''' id is converted with CLng, so a non-numeric id throws InvalidCastException. Returns the
     ''' first matching note, or Nothing.
     ''' </summary>
-    Default Public ReadOnly Property Items(ByVal id As String) As Note
+    Default Public ReadOnly Property Item(ByVal id As String) As Note
         Get
             Dim Index As Integer
 
