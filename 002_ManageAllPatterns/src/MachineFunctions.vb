@@ -9,8 +9,8 @@ Public Module MachineFunctions
     End Enum
 
     ''' <summary>
-    ''' Explicit values 100 to 111; IKON70 (106) sits between IKON33 and IKON33A, so declaration
-    ''' order is not model order.
+    ''' Explicit values 100 to 119 (only 7x models above 111); IKON70 (106) sits between IKON33
+    ''' and IKON33A, so declaration order is not model order.
     ''' </summary>
     Public Enum MachineAndModel
         IKON30 = 100
@@ -25,6 +25,11 @@ Public Module MachineFunctions
         IKON70B = 109
         IKON33B = 110
         IKON70C = 111
+        IKON70D = 113
+        IKON71 = 114
+        IKON71A = 116
+        IKON71B = 117
+        IKON72 = 119
     End Enum
 
     Public Enum MathType

@@ -81,13 +81,16 @@ Public Class MultiPort
         If SerialPort IsNot Nothing Then
             Return SerialPort.IsOpen()
         ElseIf tcpClient IsNot Nothing Then
-            Return tcpClient.Connected
+            ' A closed TcpClient has no Client, and its Connected would throw.
+            Return tcpClient.Client IsNot Nothing AndAlso tcpClient.Connected
         End If
     End Function
 
     Public Sub Write(Buffer As String)
         Console.WriteLine("WRITE")
         Threading.Thread.Sleep(100)
+        ' A TCP port closed meanwhile (Back while a read or write chain runs) sends nothing.
+        If tcpClient IsNot Nothing AndAlso tcpClient.Client Is Nothing Then Return
         If SerialPort IsNot Nothing Then SerialPort.Write(Buffer)
         If tcpClient IsNot Nothing Then tcpClient.Client.Send(System.Text.Encoding.ASCII.GetBytes(Buffer))
         Console.WriteLine("WRITE DONE")

@@ -567,10 +567,12 @@ End Sub
 #End Region
 
 
+    ' The start of a reply whose "*" CR has not arrived yet.
+    Private mPartial As String = ""
     Private Sub SerialPort_DataReceived() Handles SerialPort.DataReceived
         ' While mReadingIxdaren is True, incoming bytes are left unread in the buffer.
         If mReadingIxdaren Then Exit Sub
-        Dim response As String = ""
+        Dim response As String = mPartial
 
         Try
             Dim ByteCount = SerialPort.BytesToRead
@@ -580,8 +582,12 @@ End Sub
                     ' from later arrivals.
                     Do Until InStr(response, "*" & vbCr) <> 0
                         response = response & Chr(SerialPort.ReadByte())
-                        mAction = CurrentAction.Reading
+                        ' A reply split over two arrivals (TCP does not wait for bytes): the rest comes
+                        ' with a later event.
+                        mPartial = response
+                        If InStr(response, "*" & vbCr) = 0 AndAlso SerialPort.BytesToRead() = 0 Then Exit Sub
                     Loop
+                    mPartial = ""
                 End If
             End If
         Catch ex As Exception

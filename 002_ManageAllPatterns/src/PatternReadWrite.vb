@@ -219,7 +219,7 @@ Public Class PatternReadWrite
         ' starts at 773.
         mInitialSettingsToReadWrite = 731 + ((mSlot - 1) * 3)
         Select Case mModel
-            Case MachineFunctions.MachineAndModel.Ikon70, MachineFunctions.MachineAndModel.Ikon70A, MachineFunctions.MachineAndModel.Ikon70B, MachineFunctions.MachineAndModel.Ikon70C
+            Case MachineFunctions.MachineAndModel.Ikon70, MachineFunctions.MachineAndModel.Ikon70A, MachineFunctions.MachineAndModel.Ikon70B, MachineFunctions.MachineAndModel.Ikon70C, MachineFunctions.MachineAndModel.IKON70D, MachineFunctions.MachineAndModel.IKON71, MachineFunctions.MachineAndModel.IKON71A, MachineFunctions.MachineAndModel.IKON71B, MachineFunctions.MachineAndModel.IKON72
                 ' The name takes 10 words per slot, at a base that depends on the model. Slot 2 is
                 ' 9850 on the Ikon70 family and 12070 otherwise.
                 mPatternName = 9840 + ((mSlot - 1) * 10)
@@ -318,7 +318,7 @@ Public Class PatternReadWrite
         mInitialSettingsToReadWrite = 731 + ((mSlot - 1) * 3)
 
         Select Case mModel
-            Case MachineFunctions.MachineAndModel.Ikon70, MachineFunctions.MachineAndModel.Ikon70A, MachineFunctions.MachineAndModel.Ikon70B, MachineFunctions.MachineAndModel.Ikon70C
+            Case MachineFunctions.MachineAndModel.Ikon70, MachineFunctions.MachineAndModel.Ikon70A, MachineFunctions.MachineAndModel.Ikon70B, MachineFunctions.MachineAndModel.Ikon70C, MachineFunctions.MachineAndModel.IKON70D, MachineFunctions.MachineAndModel.IKON71, MachineFunctions.MachineAndModel.IKON71A, MachineFunctions.MachineAndModel.IKON71B, MachineFunctions.MachineAndModel.IKON72
                 mPatternName = 9840 + ((mSlot - 1) * 10)
             Case Else
                 mPatternName = 12060 + ((mSlot - 1) * 10)
@@ -888,6 +888,8 @@ Public Class PatternReadWrite
     Private Sub LoadPatternVals()
         Dim Val As Integer
         Dim FVal As Single
+        ' Cleared so a slot with fewer screens does not keep the previous slot's extra rows.
+        ReDim PatternVals(385)
         PatternVals(0) = mPattern.ID.ToString
         PatternVals(1) = mPattern.Pattern
         PatternVals(2) = mPattern.Notes

@@ -1,6 +1,9 @@
 Imports System.Reflection
 Imports System.Windows.Forms
 
+' The tests answer modal dialogs by type, so they run one at a time.
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Drives the program's forms as a user would: shows a page in a window, clicks a tile, calls a
 ''' handler, and answers a modal dialog once it is open.
