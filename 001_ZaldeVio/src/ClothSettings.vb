@@ -5,7 +5,7 @@
 Public Class ClothSettings
     Inherits Form
 
-    Private WithEvents btnClose As New Button With {.Text = "Close", .Dock = DockStyle.Bottom, .Height = 38, .FlatStyle = FlatStyle.Flat}
+    Friend WithEvents btnClose As New Button With {.Text = "Close", .Dock = DockStyle.Bottom, .Height = 38, .FlatStyle = FlatStyle.Flat}
 
     Public Sub New()
         Dim title As New Label With {.Text = "Kloth Settings", .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter,

@@ -162,7 +162,7 @@ Public Module Common
 
     ''' <summary>
     ''' The whole dataset is rewritten to Patterns.xml after every added row, and the date is stored
-    ''' as text in the current culture's short format.
+    ''' as text year first (yyyy-MM-dd), so the history's text sort puts the newest first.
     ''' </summary>
     Public Sub AddDownloadedPattern(Program As String, Name As String, dDate As Date)
         OpenPatternsDataset()
@@ -170,7 +170,7 @@ Public Module Common
 
         row.Programs = Program
         row.Name = Name
-        row._Date = dDate.ToShortDateString
+        row._Date = dDate.ToString("yyyy-MM-dd")
 
         PatternsDataset.dtPatterns.AdddtPatternsRow(row)
         PatternsDataset.WriteXml(AppPath() & "Patterns.xml")
@@ -232,8 +232,8 @@ Public Module Common
     End Function
 
     Public Function AppPath() As String
-        ' Ends with a backslash so file names can be appended directly.
-        Return Application.StartupPath & "\"
+        ' Ends with the folder separator so file names can be appended directly.
+        Return Application.StartupPath & IO.Path.DirectorySeparatorChar
     End Function
 
     Public Sub CloseKosi()

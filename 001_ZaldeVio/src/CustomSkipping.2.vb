@@ -607,7 +607,7 @@ Partial Public Class CustomSkipping
 
         If NewFile.FileName <> "" Then
             If Not System.IO.Directory.Exists(AppPath() & "SkipLaneToLaneLR") Then System.IO.Directory.CreateDirectory(AppPath() & "SkipLaneToLaneLR")
-            SaveLeftToRight(AppPath() & "SkipLaneToLaneLR\" & NewFile.FileName)
+            SaveLeftToRight(AppPath() & "SkipLaneToLaneLR" & IO.Path.DirectorySeparatorChar & NewFile.FileName)
         End If
 
     End Sub
@@ -619,7 +619,7 @@ Partial Public Class CustomSkipping
 
         If NewFile.FileName <> "" Then
             If Not System.IO.Directory.Exists(AppPath() & "SkipLaneToLaneRL") Then System.IO.Directory.CreateDirectory(AppPath() & "SkipLaneToLaneRL")
-            SaveRightToLeft(AppPath() & "SkipLaneToLaneRL\" & NewFile.FileName)
+            SaveRightToLeft(AppPath() & "SkipLaneToLaneRL" & IO.Path.DirectorySeparatorChar & NewFile.FileName)
         End If
 
     End Sub

@@ -345,11 +345,8 @@ Public Class GlbalLaneToLaneAdjustments
                         ' The values are taken as text from column 1, the raw value column, not
                         ' the inches or centimeter columns.
                         currentValue = grdRightToLeft.ActiveSheet.GetText(x, 1).ToString
-                        Step7(x) = currentValue
+                        Step7(89 - x) = currentValue ' the words past the lanes stay where they were read
                     Next
-                    ' Reversing all 90 entries puts grid row 0 into the last word of the D8969
-                    ' block.
-                    Array.Reverse(Step7)
                     ' Grid row x goes to word 89-x, the same mapping the read uses, so a read
                     ' followed by a send leaves the grid rows where they were.
                     Dim tmpPlCaddress As OmronPlcAddress
@@ -889,7 +886,7 @@ Public Class GlbalLaneToLaneAdjustments
             Dim tmpFileName As String = mSavebox.FileName
             ' The name from SaveBox is appended as given. Any extension has to come from SaveBox
             ' for the "xml" filter in PatternList to list the file again.
-            SaveLeftToRight(AppPath() & "GlobalSkipLaneToLaneLR\" & tmpFileName)
+            SaveLeftToRight(AppPath() & "GlobalSkipLaneToLaneLR" & IO.Path.DirectorySeparatorChar & tmpFileName)
         End If
     End Sub
 
@@ -898,7 +895,7 @@ Public Class GlbalLaneToLaneAdjustments
         mSavebox.ShowDialog()
         If Not mSavebox.FileName = "" Then
             Dim tmpFileName As String = mSavebox.FileName
-            SaveRightToLeft(AppPath() & "GlobalSkipLaneToLaneRL\" & tmpFileName)
+            SaveRightToLeft(AppPath() & "GlobalSkipLaneToLaneRL" & IO.Path.DirectorySeparatorChar & tmpFileName)
         End If
     End Sub
 

@@ -168,7 +168,7 @@ Public Class HR_Modifier
 
     Private Sub btnWrite_Click(sender As Object, e As EventArgs) Handles btnWrite.Click
         Dim iVal As Integer
-        If txtWriteAddress.Text.Length >= 4 Then
+        If txtWriteAddress.Text.Length >= 4 AndAlso GetCorrectFormat(txtWriteAddress.Text) Then
             Try
                 ' Text-to-Integer conversion throws on non-numeric text but rounds fractions to
                 ' even, so "0.5" becomes 0 and "1.5" becomes 2.

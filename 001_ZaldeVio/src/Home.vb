@@ -45,6 +45,7 @@ Public Class Home
                 ShowPanel(PanelList.Settings)
                 Exit Sub
             Case Else
+                ShowPanel(0) ' no big button chosen yet: keep every panel hidden
                 Exit Sub
         End Select
     End Sub

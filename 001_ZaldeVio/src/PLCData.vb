@@ -435,6 +435,7 @@ Public Class PLCData
 
                 Dim startDM As Integer = DMVal
                 Dim Addr As OmronDriver131.Omron.OmronPlcAddress
+                Dim Vals(59) As String ' this block's own 60 words, so it ends at D32759
                 For i = 0 To 60 - 1
                     Vals(i) = ValsToWrite(DM)
 
@@ -455,6 +456,7 @@ Public Class PLCData
 
                 Dim startDM As Integer = DMVal
                 Dim Addr As OmronDriver131.Omron.OmronPlcAddress
+                Dim Vals(7) As String ' the last 8 words, D32760 to D32767
                 For i = 0 To 8 - 1
                     Vals(i) = ValsToWrite(DM)
 

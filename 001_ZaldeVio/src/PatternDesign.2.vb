@@ -112,8 +112,13 @@ Partial Public Class PatternDesign
     End Function
     Private Sub DoWait()
         Dim frm As WaitForm = New WaitForm()
-        ' ShowDialog blocks the caller until the wait form closes.
-        frm.ShowDialog()
+        ' Run, not ShowDialog: under Mono a dialog on this thread would disable the main window too,
+        ' and the Abort that ends it skips re-enabling it. Disposing closes the window on Abort.
+        Try
+            Application.Run(frm)
+        Finally
+            frm.Dispose()
+        End Try
     End Sub
 
 

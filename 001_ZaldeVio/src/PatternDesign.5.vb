@@ -175,6 +175,9 @@ Partial Public Class PatternDesign
     ''' Starts a blank pattern, with the default system settings bound to the settings grid.
     ''' </summary>
     Private Sub NewPattern()
+        ' Asked first, so a pattern left unnamed keeps the one on screen.
+        Dim TmpPatternName As String = Trim(SetPatternName)
+        If TmpPatternName = "" Then Exit Sub
         mPattern = New Jalmeria.Pattern
         Dim dtSettings As DataTable
         dtSettings = mPattern.GetPatternDefaultSystemSettings
@@ -182,7 +185,6 @@ Partial Public Class PatternDesign
         grdSettings.Sheets(0).DataSource = dtSettings
         SetLoadScreenCombos(2)
 
-        Dim TmpPatternName As String = Trim(SetPatternName)
         ' The label, load grids, notes and graphs are refreshed only when a non-blank name is
         ' given.
         If TmpPatternName <> "" Then
@@ -430,8 +432,6 @@ Partial Public Class PatternDesign
         mWait.Start()
 
         mSender.OmronReadPattern(slot)
-        ' The driver is synchronous (AsyncMode False), so a read that stopped short leaves the wait up.
-        If mWait.IsAlive Then mWait.Abort()
 
     End Sub
 

@@ -1299,7 +1299,7 @@ Partial Class PatternDesign
         '
         'mOmron
         '
-        Me.mOmron.AsyncMode = False
+        Me.mOmron.AsyncMode = True
         Me.mOmron.BaudRate = 115200
         Me.mOmron.DataBits = 8
         Me.mOmron.DisableSubscriptions = False

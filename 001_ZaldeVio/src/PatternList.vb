@@ -80,7 +80,7 @@ Public Class PatternList
             strAllFiles = Directory.GetFiles(mFolderPath)
             For Each FName As String In strAllFiles
                 Patterns(index) = FName
-                Dim n As Integer = FName.LastIndexOf("\") + 1
+                Dim n As Integer = FName.LastIndexOfAny({"\"c, "/"c}) + 1 ' Mono lists paths with "/"
                 Dim i As Integer = FName.LastIndexOf(".") + 1
                 If FName.Substring(i) = extension Then
                     Dim PText As String = FName.Substring(n)

@@ -415,7 +415,7 @@ Public Class PatternReadWrite
 
 
         ' Three words from D11050 are joined, decoded to text, stripped of nulls and compared with
-        ' the configured model string. On a mismatch only a balloon is shown, and the chain stops
+        ' the configured model string. On a mismatch GotError is raised, and the chain stops
         ' because AfterReadDone is not raised.
         If n1 = 11050 Then
 
@@ -426,7 +426,7 @@ Public Class PatternReadWrite
                 mCheckMachine = True
             Else
                 mCheckMachine = False
-                Common.doBalloon("Kosi Thoughtware is : " & KosiThoughtware() & "   /   PLC Thoughtware is : " & PLC_Thoughtware & " They Must Match", 10)
+                RaiseEvent GotError("Kosi Thoughtware is : " & KosiThoughtware() & "   /   PLC Thoughtware is : " & PLC_Thoughtware & " They Must Match")
 
                 Exit Sub
             End If
@@ -435,10 +435,10 @@ Public Class PatternReadWrite
 
         If n1 = mPatternName Then
             Dim x As System.Collections.ObjectModel.Collection(Of String) = e.Values
-            mPattern.Pattern = Common.GetPatternName(x)
-            ' A blank name also stops the chain, with only the balloon shown.
+            mPattern.Pattern = Trim(Common.GetPatternName(x))
+            ' A blank name also stops the chain, with GotError raised.
             If Trim(mPattern.Pattern) = "" Then
-                Common.doBalloon("Pattern Name is Blank, Match Kosi Thoughtware to Thoughtware in PLC", 5)
+                RaiseEvent GotError("Pattern Name is Blank, Match Kosi Thoughtware to Thoughtware in PLC")
                 Exit Sub
             End If
             RaiseEvent GotPatternName(mPattern, mSlot)

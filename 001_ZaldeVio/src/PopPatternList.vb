@@ -44,7 +44,7 @@ Public Class PopPatternList
         strAllFiles = Directory.GetFiles(AppPath() & Folder)
         For Each FName As String In strAllFiles
             strArray(index) = FName ' Store the full path of each file in the array.
-            Dim n As Integer = FName.LastIndexOf("\") + 1
+            Dim n As Integer = FName.LastIndexOfAny({"\"c, "/"c}) + 1
             Dim i As Integer = FName.LastIndexOf(".") + 1
             If FName.Substring(i) = "txt" Then
                 Dim PText As String = FName.Substring(n)

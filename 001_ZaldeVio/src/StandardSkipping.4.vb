@@ -437,7 +437,7 @@ Partial Public Class StandardSkipping
             ' AppPath() is joined directly to the folder name, so it must end with a path
             ' separator. Patterns are saved into the same LaneToLaneLR folder that the open and
             ' delete lists read.
-            dsLeftToRight.WriteXml(AppPath() & "LaneToLaneLR\" & filename)
+            dsLeftToRight.WriteXml(AppPath() & "LaneToLaneLR" & IO.Path.DirectorySeparatorChar & filename)
         End If
     End Sub
     Private Sub SaveRightToLeft() Handles mnuSaveRightToLeft.Click
@@ -447,7 +447,7 @@ Partial Public Class StandardSkipping
             Dim filename As String = sb.FileName
             ' Right-to-left patterns are kept in the LaneToLaneRL folder, separate from
             ' left-to-right patterns.
-            dsRightToLeft.WriteXml(AppPath() & "LaneToLaneRL\" & filename)
+            dsRightToLeft.WriteXml(AppPath() & "LaneToLaneRL" & IO.Path.DirectorySeparatorChar & filename)
         End If
     End Sub
     Private Sub OpenPatternFromFile(ByVal Path As String, ByVal LeftOrRight As String)

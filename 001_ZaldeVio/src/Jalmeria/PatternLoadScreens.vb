@@ -187,8 +187,10 @@ Public Class PatternLoadScreens
             For cou = index To List.Count - 1
 
                 If Me(cou).FeetTravel <= 0 Then
+                    Remove(index)
                     Return "You Entered a value that caused a 0 load to be invalid, row will not be added"
                 ElseIf Me(cou).EndFootage >= mPattern.Travel And Me(cou).Loads <> 0 Then
+                    Remove(index)
                     Return "You Entered a value that caused the oil pattern distance to be exceeded, row will not be added"
                 End If
 
@@ -226,8 +228,10 @@ Public Class PatternLoadScreens
             For cou = index To List.Count - 1
 
                 If Me(cou).FeetTravel >= 0 Then
+                    Remove(index)
                     Return "You Entered a value that caused a 0 load to be invalid, row will not be added"
                 ElseIf Me(cou).EndFootage < 0 Or (Me(cou).EndFootage <= 0 And Me(cou).Loads <> 0) Then
+                    Remove(index)
                     Return "You Entered a value that caused the return distance to be exceeded, row will not be added"
                 End If
 
