@@ -75,7 +75,7 @@ Public Class DataMemoryModifier
         Dim val As String
 
         Try
-            val = txtValue.Text
+            val = Hex(CInt("&H" & txtValue.Text)) ' the word is hex (TreatDataAsHex); empty or non-hex text is refused below
         Catch ex As Exception
             doBalloon("Write Value must be a number", 4)
             Exit Sub

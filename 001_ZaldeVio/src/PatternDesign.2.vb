@@ -111,13 +111,17 @@ Partial Public Class PatternDesign
 
     End Function
     Private Sub DoWait()
-        Dim frm As WaitForm = New WaitForm()
-        ' Run, not ShowDialog: under Mono a dialog on this thread would disable the main window too,
-        ' and the Abort that ends it skips re-enabling it. Disposing closes the window on Abort.
+        Dim frm As WaitForm = Nothing
+        ' The form is shown by the page's thread (under Mono a dialog on this thread disables the
+        ' main window for good once Abort ends it); this thread only keeps it up until the Abort.
         Try
-            Application.Run(frm)
+            Me.BeginInvoke(Sub()
+                               frm = New WaitForm()
+                               frm.Show()
+                           End Sub)
+            Threading.Thread.Sleep(Threading.Timeout.Infinite)
         Finally
-            frm.Dispose()
+            Me.BeginInvoke(Sub() frm.Dispose())
         End Try
     End Sub
 
