@@ -42,15 +42,6 @@ Public Class PatternDesignTests
         Made.ForEach(AddressOf File.Delete)
     End Sub
 
-    Private Shared Function Wait(condition As Func(Of Boolean), Optional seconds As Integer = 8) As Boolean
-        Dim sw = Stopwatch.StartNew()
-        Do Until condition() OrElse sw.ElapsedMilliseconds > seconds * 1000
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-        Return condition()
-    End Function
-
     ''' <summary>Writes the HOUSE pattern (LibraryTests) under name into the Patterns folder.</summary>
     Private Function PatternFile(name As String, Optional lines As String() = Nothing) As String
         Made.Add(Folder & name & ".txt")
@@ -281,7 +272,7 @@ Public Class PatternDesignTests
                                            Click(d.btnReadWrite)
                                        End Sub)
             Click(page.btnSend)
-            Assert.True(Wait(Function() Said.Contains("Download Complete!")))
+            Assert.True(Wait(Function() Said.Contains("Download Complete!"), 8))
             Assert.Equal("Send TSEND #15", Said(0))
             ' Slot 15 of an IW 7.0: name D9980, settings D773, start/stop D2090 (reverse +30), loads D3130, speeds D3650, end footage D2630.
             Assert.Equal({"5453", "454E", "4420", "2020"}, Words("D9980", 4))
@@ -320,7 +311,7 @@ Public Class PatternDesignTests
                         End Sub
             Answer(slot2)
             Click(page.btnRead)
-            Assert.True(Wait(Function() Said.Contains("Read Successful!")))
+            Assert.True(Wait(Function() Said.Contains("Read Successful!"), 8))
             Assert.Equal("Read from slot #2 to current display?", Said(0))
             Assert.Equal("TREAD", page.lblPatternName.Text)
             Assert.Equal({"4L", "2L"}, Rows(page.fpForward, 0))
@@ -328,16 +319,16 @@ Public Class PatternDesignTests
             Assert.Equal({"20", "0"}, Rows(page.fpReverse, 6))
             Assert.Equal({"50", "38", "9", "30"}, Rows(page.grdSettings, 1))
             Assert.StartsWith("This Pattern Up Loaded From Slot # 2 ", page.txtNotes.Text)
-            Assert.True(Wait(Function() Not Application.OpenForms.OfType(Of WaitForm).Any()))
+            Assert.True(Wait(Function() Not Application.OpenForms.OfType(Of WaitForm).Any(), 8))
             ' The window takes clicks again (Mono keeps that state beneath Control.Enabled).
             Assert.True(CBool(GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("IsEnabled", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {page.FindForm().Handle})))
 
             ZaldeVio.My.MySettings.Default.MachineIndex = MachineFunctions.MachineAndModel.IKON70
             Answer(slot2)
             Click(page.btnRead)
-            Assert.True(Wait(Function() Said.Last().EndsWith("They Must Match")))
+            Assert.True(Wait(Function() Said.Last().EndsWith("They Must Match"), 8))
             Assert.Equal("Kosi Thoughtware is : IW 7.0   /   PLC Thoughtware is : K3.3 They Must Match", Said.Last())
-            Assert.True(Wait(Function() Not Application.OpenForms.OfType(Of WaitForm).Any()))
+            Assert.True(Wait(Function() Not Application.OpenForms.OfType(Of WaitForm).Any(), 8))
         End Using
     End Sub
 

@@ -33,15 +33,6 @@ Public Class PlcScreenTests
         Main.Close()
     End Sub
 
-    Private Shared Function Wait(done As Func(Of Boolean), Optional seconds As Double = 5) As Boolean
-        Dim till = Date.Now.AddSeconds(seconds)
-        Do Until done() OrElse Date.Now > till
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-        Return done()
-    End Function
-
     Private Shared ReadOnly Property Main As mMain
         Get
             Return ZaldeVio.My.MyProject.Forms.mMain

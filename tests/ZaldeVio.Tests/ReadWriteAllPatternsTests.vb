@@ -11,24 +11,15 @@ Imports ZaldeVio
 <Collection("PLC")>
 Public Class ReadWriteAllPatternsTests
 
-    Private Shared Sub Wait(done As Func(Of Boolean), seconds As Integer)
-        Dim limit = Date.Now.AddSeconds(seconds)
-        Do Until done() OrElse Date.Now > limit
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-        Assert.True(done())
-    End Sub
-
     ''' <summary>Closes the balloon the page shows, from the PLC reply's thread, when a chain ends.</summary>
     Private Shared Sub CloseBalloon(text As String, seconds As Integer)
         Dim box As MyMessageBox = Nothing
-        Wait(Function()
-                 box = Application.OpenForms.OfType(Of MyMessageBox)().FirstOrDefault(Function(b) b.lblAlert.Text = text)
-                 Return box IsNot Nothing
-             End Function, seconds)
+        Assert.True(Wait(Function()
+                             box = Application.OpenForms.OfType(Of MyMessageBox)().FirstOrDefault(Function(b) b.lblAlert.Text = text)
+                             Return box IsNot Nothing
+                         End Function, seconds))
         box.Invoke(Sub() box.btnOK.PerformClick())
-        Wait(Function() Not box.Visible, 5)
+        Assert.True(Wait(Function() Not box.Visible, 5))
     End Sub
 
     ''' <summary>Answers the next file dialog as a user does: types the path and presses Open/Save.</summary>
@@ -57,7 +48,7 @@ Public Class ReadWriteAllPatternsTests
         Dim sent = 0
         AddHandler rw.PatternSent, Sub(s As Integer) sent = s
         rw.OmronWritePattern(slot, p)
-        Wait(Function() sent = slot, 10)
+        Assert.True(Wait(Function() sent = slot, 10))
         rw.PLCTC.ClosePort()
     End Sub
 
@@ -66,7 +57,7 @@ Public Class ReadWriteAllPatternsTests
         Dim plc As New ManageAllPatterns.PLCTC("127.0.0.1"), reply As String = Nothing
         AddHandler plc.ReadDone, Sub(t, i, message, v, s) reply = message
         plc.Read(ManageAllPatterns.PLCTC.MemoryType.DM, address, count)
-        Wait(Function() reply IsNot Nothing, 5)
+        Assert.True(Wait(Function() reply IsNot Nothing, 5))
         plc.ClosePort()
         Return reply.Substring(35, count * 4)
     End Function
@@ -152,13 +143,13 @@ Public Class ReadWriteAllPatternsTests
         Dim plc = page.GetType().GetField("_mSender", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(page).PLCTC
         Dim port As ManageAllPatterns.MultiPort = plc.GetType().GetField("_SerialPort", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(plc)
         Dim later = Date.Now.AddMilliseconds(300)
-        Wait(Function() Date.Now > later, 1)
+        Assert.True(Wait(Function() Date.Now > later, 1))
         Assert.True(port.IsOpen())
         Run(page.Header, "bBack_Click", Nothing, EventArgs.Empty)
         Assert.IsType(Of Home)(main.Controls(0))
         Assert.False(port.IsOpen())
         later = Date.Now.AddMilliseconds(500)
-        Wait(Function() Date.Now > later, 1)
+        Assert.True(Wait(Function() Date.Now > later, 1))
         Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) f.GetType().DeclaringType Is GetType(MessageBox))
         main.Close()
     End Sub

@@ -32,15 +32,6 @@ Public Class SkippingTests
         Plc.Dispose()
     End Sub
 
-    Private Shared Function Wait(condition As Func(Of Boolean)) As Boolean
-        Dim sw = Stopwatch.StartNew()
-        Do Until condition() OrElse sw.ElapsedMilliseconds > 5000
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-        Return condition()
-    End Function
-
     Private Sub Put(address As String, ParamArray values As Integer())
         Plc.WriteData(New OmronPlcAddress(address, values.Length), values.Select(Function(v) v.ToString()).ToArray())
     End Sub

@@ -27,6 +27,16 @@ Public Module Ui
         Return owner.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(owner, args)
     End Function
 
+    ''' <summary>Pumps the window messages until condition holds or the seconds run out.</summary>
+    Public Function Wait(condition As Func(Of Boolean), Optional seconds As Double = 5) As Boolean
+        Dim till = Date.Now.AddSeconds(seconds)
+        Do Until condition() OrElse Date.Now > till
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Return condition()
+    End Function
+
     ''' <summary>Runs answer on the first open form of type T, from inside its modal loop.</summary>
     Public Sub Answer(Of T As Form)(answer As Action(Of T))
         Dim timer As New Timer With {.Interval = 50}
