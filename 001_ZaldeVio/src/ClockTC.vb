@@ -110,9 +110,9 @@ Public Class ClockTC
         mSecond = DataString.Substring(10, 2)
 
         ' Invoke runs each update on the form's UI thread.
-        Me.Invoke(New MyDelegate(Sub() txtMinSec.Text = mMinute & mSecond))
-        Me.Invoke(New MyDelegate(Sub() txtDayHour.Text = mDay & mHour))
-        Me.Invoke(New MyDelegate(Sub() txtYearMonth.Text = mYear & mMonth))
+        Me.Invoke(New MyDelegate(Sub() txtMinSec.Text = mMinute.ToString("00") & mSecond.ToString("00")))
+        Me.Invoke(New MyDelegate(Sub() txtDayHour.Text = mDay.ToString("00") & mHour.ToString("00")))
+        Me.Invoke(New MyDelegate(Sub() txtYearMonth.Text = mYear.ToString("00") & mMonth.ToString("00")))
         Me.Invoke(New MyDelegate(Sub() txtDayOfWeek.Text = GetDayOfWeekNumber(mMonth.ToString & "/" & mDay.ToString & "/" & mYear.ToString)))
 
     End Sub

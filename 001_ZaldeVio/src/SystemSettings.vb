@@ -45,7 +45,6 @@ Public Class SystemSettings
   End Sub
 
   Private Sub CloseBox_Click(sender As Object, e As EventArgs) Handles Header.ExitRequest
-    KillOmron()
     Common.CloseKosi()
   End Sub
 

@@ -165,15 +165,14 @@ Public Class pProductCalculator
     End Sub
 
     Private Sub GridButtons_MouseEnter(sender As Object, e As EventArgs) Handles btnConditioner.MouseEnter, btnConcentratedCleaner.MouseEnter, btnSuperConcentratedCleaner.MouseEnter _
-        , btnFlexCartridge.MouseEnter
+        , btnFlexCartridge.MouseEnter, btnCloth.MouseEnter
         Dim lblbtn As DevExpress.XtraEditors.LabelControl = CType(sender, DevExpress.XtraEditors.LabelControl)
-        ' Hover enlarges the label text to 20 points and MouseLeave sets it to 16. The Cloth label
-        ' is not in either handler list.
+        ' Hover enlarges the label text to 20 points and MouseLeave sets it to 16.
         lblbtn.Font = New System.Drawing.Font(lblbtn.Font.FontFamily, 20)
     End Sub
 
     Private Sub GridButtons_MouseLeave(sender As Object, e As EventArgs) Handles btnConditioner.MouseLeave, btnConcentratedCleaner.MouseLeave, btnSuperConcentratedCleaner.MouseLeave _
-       , btnFlexCartridge.MouseLeave
+       , btnFlexCartridge.MouseLeave, btnCloth.MouseLeave
         Dim lblbtn As DevExpress.XtraEditors.LabelControl = CType(sender, DevExpress.XtraEditors.LabelControl)
         lblbtn.Font = New System.Drawing.Font(lblbtn.Font.FontFamily, 16)
     End Sub

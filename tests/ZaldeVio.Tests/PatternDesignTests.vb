@@ -247,15 +247,15 @@ Public Class PatternDesignTests
         Using Open("THOUSE", page)
             Dim chart = Function() CType(GetType(C1.Win.C1Chart.ChartDataArray).GetField("Values", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(page.Chart.ChartGroups.ChartGroupsCollection(0).ChartData.SeriesList(0).Y), Single())
             Dim views = Function() {chart()(2).ToString(), chart()(5).ToString(), page.grdTrackZone.ActiveSheet.GetText(1, 1), page.grdArrowZone.ActiveSheet.GetText(0, 1),
-                                    page.FpLane.ActiveSheet.Cells(1, 5).BackColor.Name, page.lblOVF.Text, page.lblBCT.Text}
-            ' Forward 10 loads of 50 on boards 2-38 up to 17.8 ft.
-            Assert.Equal({"500", "500", "1.13", "550", "Purple", "18.5 mL", "494"}, views())
+                                    page.FpLane.ActiveSheet.Cells(1, 5).BackColor.Name, page.FpLane.ActiveSheet.Cells(10, 5).BackColor.Name, page.lblOVF.Text, page.lblBCT.Text}
+            ' Forward 10 loads of 50 on boards 2-38 up to 17.8 ft; the loaded reverse row (boards 5-35) runs from 30 ft back to 19.8 ft.
+            Assert.Equal({"500", "500", "1.13", "550", "Purple", "Purple", "18.5 mL", "494"}, views())
             ClickRow(page.fpForward, 0)
             page.EditRowForward.PerformClick()
             page.drpFStart.SelectedIndex = 3
             Click(page.btnFAdd)
             ' Now boards 5-35 only.
-            Assert.Equal({"0", "500", "1.67", "175", "White", "15.5 mL", "434"}, views())
+            Assert.Equal({"0", "500", "1.67", "175", "White", "Purple", "15.5 mL", "434"}, views())
         End Using
     End Sub
 

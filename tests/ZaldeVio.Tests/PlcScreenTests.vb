@@ -149,7 +149,7 @@ Public Class PlcScreenTests
     End Sub
 
     <Fact>
-    Public Sub SystemSettings_StepsAValueWithinItsRange_SendsAllAndReadsThemBack()
+    Public Sub SystemSettings_StepsAValueWithinItsRange_SendsAll_ReadsThemBackAfterACancelledExit()
         Click(Start().btnSystemSettings)
         Dim page = CType(Main.Controls(0), SystemSettings), sheet = page.grdSettings.ActiveSheet
         ' A click on the first row (Last Squirt, 20 to 57).
@@ -164,6 +164,11 @@ Public Class PlcScreenTests
         For r = 0 To 11
             sheet.SetText(r, 2, "1")
         Next
+        ' Exit answered Cancel keeps the page's PLC link.
+        Boxes.Stop()
+        Answer(Of MyMessageBox)(Sub(b) b.btnCancel.PerformClick())
+        Run(page.Header, "bExit_Click", Nothing, EventArgs.Empty)
+        Boxes.Start()
         Click(page.btnRead)
         Assert.True(Wait(Function() Said.Contains("Read Done")))
         Assert.Equal(sent, Enumerable.Range(0, 12).Select(Function(r) sheet.GetText(r, 2)))

@@ -1831,7 +1831,7 @@ Public Class Pattern
             End If
         Next
         For index As Integer = 0 To mReverse.Count - 1
-            If Reverses(index).Loads <> 0 And Math.Round(Reverses(index).StartFootage) >= feet Then
+            If Reverses(index).Loads <> 0 And Math.Round(Reverses(index).StartFootage) >= feet And Reverses(index).EndFootage <= feet Then
                 If board >= Reverses(index).Start And board <= Reverses(index).Stop Then
                     ArrowStatus += 2
                     Exit For
