@@ -1,6 +1,6 @@
 ''' <summary>
-''' The "please wait" box shown while a pattern is read from a slot. PatternDesign shows it with
-''' ShowDialog on its own thread and ends that thread when the read is over.
+''' The "please wait" box shown while a pattern is read from a slot. PatternDesign shows it on the
+''' page's thread and disposes it when the read is over.
 ''' </summary>
 Public Class WaitForm
 
