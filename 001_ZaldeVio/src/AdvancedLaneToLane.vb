@@ -310,11 +310,19 @@ Public Class AdvancedLaneToLane
 	End Sub
 
     Private Sub btnLeftToRight_Click(sender As System.Object, e As System.EventArgs) Handles btnLeftToRight.Click
-        TurnOnLeftToRight()
+        Try
+            TurnOnLeftToRight()
+        Catch ex As Exception
+            'not connected yet error - ignore it.
+        End Try
     End Sub
 
     Private Sub btnRighToLeft_Click(sender As System.Object, e As System.EventArgs) Handles btnRightToLeft.Click
-        TurnOnRightToLeft()
+        Try
+            TurnOnRightToLeft()
+        Catch ex As Exception
+            'not connected yet error - ignore it.
+        End Try
     End Sub
 
     ''' <summary>
@@ -372,6 +380,7 @@ Public Class AdvancedLaneToLane
                 ' Step n is stored at D23110+n. Step 1 is D23111 and step 8 is D23118, so each
                 ' word lines up with e.Values(n-1) from the 8-word read at D23111.
                 mOmron.WriteData("D23111", value.ToString)
+                lblStep1Value.Text = value.ToString
                 ' Reads all eight steps back so the label shows what the controller now holds, not
                 ' the locally computed value.
                 mOmron.ReadAny("D23111", 8)
@@ -384,6 +393,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep2Value.Text
                 value -= 10
                 mOmron.WriteData("D23112", value.ToString)
+                lblStep2Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
 
@@ -393,6 +403,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep3Value.Text
                 value -= 10
                 mOmron.WriteData("D23113", value.ToString)
+                lblStep3Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
 
@@ -402,6 +413,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep4Value.Text
                 value -= 10
                 mOmron.WriteData("D23114", value.ToString)
+                lblStep4Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
 
@@ -411,6 +423,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep5Value.Text
                 value -= 10
                 mOmron.WriteData("D23115", value.ToString)
+                lblStep5Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
             ' Step 6 is D23116, which arrives as e.Values(5). For example, 40 shown becomes 30
@@ -421,6 +434,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep6Value.Text
                 value -= 10
                 mOmron.WriteData("D23116", value.ToString)
+                lblStep6Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
             If lblStep7.BackColor = Color.LightYellow Then
@@ -429,6 +443,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep7Value.Text
                 value -= 10
                 mOmron.WriteData("D23117", value.ToString)
+                lblStep7Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
             If lblStep8.BackColor = Color.LightYellow Then
@@ -437,6 +452,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep8Value.Text
                 value -= 10
                 mOmron.WriteData("D23118", value.ToString)
+                lblStep8Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
         Catch ex As Exception
@@ -456,6 +472,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep1Value.Text
                 value += 10
                 mOmron.WriteData("D23111", value.ToString)
+                lblStep1Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
 
@@ -465,6 +482,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep2Value.Text
                 value += 10
                 mOmron.WriteData("D23112", value.ToString)
+                lblStep2Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
 
@@ -474,6 +492,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep3Value.Text
                 value += 10
                 mOmron.WriteData("D23113", value.ToString)
+                lblStep3Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
 
@@ -483,6 +502,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep4Value.Text
                 value += 10
                 mOmron.WriteData("D23114", value.ToString)
+                lblStep4Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
 
@@ -492,6 +512,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep5Value.Text
                 value += 10
                 mOmron.WriteData("D23115", value.ToString)
+                lblStep5Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
             If lblStep6.BackColor = Color.LightYellow Then
@@ -500,6 +521,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep6Value.Text
                 value += 10
                 mOmron.WriteData("D23116", value.ToString)
+                lblStep6Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
             If lblStep7.BackColor = Color.LightYellow Then
@@ -508,6 +530,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep7Value.Text
                 value += 10
                 mOmron.WriteData("D23117", value.ToString)
+                lblStep7Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
             If lblStep8.BackColor = Color.LightYellow Then
@@ -516,6 +539,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep8Value.Text
                 value += 10
                 mOmron.WriteData("D23118", value.ToString)
+                lblStep8Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
         Catch ex As Exception
@@ -536,6 +560,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep1Value.Text
                 value -= 1
                 mOmron.WriteData("D23111", value.ToString)
+                lblStep1Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
 
@@ -545,6 +570,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep2Value.Text
                 value -= 1
                 mOmron.WriteData("D23112", value.ToString)
+                lblStep2Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
 
@@ -554,6 +580,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep3Value.Text
                 value -= 1
                 mOmron.WriteData("D23113", value.ToString)
+                lblStep3Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
 
@@ -563,6 +590,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep4Value.Text
                 value -= 1
                 mOmron.WriteData("D23114", value.ToString)
+                lblStep4Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
 
@@ -572,6 +600,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep5Value.Text
                 value -= 1
                 mOmron.WriteData("D23115", value.ToString)
+                lblStep5Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
             If lblStep6.BackColor = Color.LightYellow Then
@@ -580,6 +609,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep6Value.Text
                 value -= 1
                 mOmron.WriteData("D23116", value.ToString)
+                lblStep6Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
             If lblStep7.BackColor = Color.LightYellow Then
@@ -588,6 +618,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep7Value.Text
                 value -= 1
                 mOmron.WriteData("D23117", value.ToString)
+                lblStep7Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
             If lblStep8.BackColor = Color.LightYellow Then
@@ -596,6 +627,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep8Value.Text
                 value -= 1
                 mOmron.WriteData("D23118", value.ToString)
+                lblStep8Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
         Catch ex As Exception
@@ -615,6 +647,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep1Value.Text
                 value += 1
                 mOmron.WriteData("D23111", value.ToString)
+                lblStep1Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
 
@@ -624,6 +657,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep2Value.Text
                 value += 1
                 mOmron.WriteData("D23112", value.ToString)
+                lblStep2Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
 
@@ -633,6 +667,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep3Value.Text
                 value += 1
                 mOmron.WriteData("D23113", value.ToString)
+                lblStep3Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
 
@@ -642,6 +677,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep4Value.Text
                 value += 1
                 mOmron.WriteData("D23114", value.ToString)
+                lblStep4Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
 
@@ -651,6 +687,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep5Value.Text
                 value += 1
                 mOmron.WriteData("D23115", value.ToString)
+                lblStep5Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
             If lblStep6.BackColor = Color.LightYellow Then
@@ -659,6 +696,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep6Value.Text
                 value += 1
                 mOmron.WriteData("D23116", value.ToString)
+                lblStep6Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
             If lblStep7.BackColor = Color.LightYellow Then
@@ -667,6 +705,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep7Value.Text
                 value += 1
                 mOmron.WriteData("D23117", value.ToString)
+                lblStep7Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
             If lblStep8.BackColor = Color.LightYellow Then
@@ -675,6 +714,7 @@ Public Class AdvancedLaneToLane
                 value = lblStep8Value.Text
                 value += 1
                 mOmron.WriteData("D23118", value.ToString)
+                lblStep8Value.Text = value.ToString
                 mOmron.ReadAny("D23111", 8)
             End If
         Catch ex As Exception

@@ -285,6 +285,10 @@ Public Class SkippingTests
             Click(page.btnPlus10)
             Assert.True(Wait(Function() Val(page.lblStep3Value.Text) = 112))
             AssertWords("D23113", 112)
+            ' Two presses before the controller's reply both count.
+            Run(page, "btnPlus10_Click", page.btnPlus10, EventArgs.Empty)
+            Run(page, "btnPlus10_Click", page.btnPlus10, EventArgs.Empty)
+            AssertWords("D23113", 132)
             Click(page.btnRightToLeft)
             AssertWords("20", 2)
         End Using
