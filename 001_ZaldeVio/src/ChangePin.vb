@@ -2,6 +2,7 @@ Imports System.IO.Ports
 
 Public Class ChangePin
     Private mAction As CurrentAction
+    Private mReceived As String = ""
     Private posX As Integer
     Private posY As Integer
     Dim drag As Boolean
@@ -52,7 +53,7 @@ Public Class ChangePin
         SerialPort.DataBits = 8
         SerialPort.StopBits = StopBits.One
         ' A threshold of 1 fires DataReceived for every byte, so one reply may come in over
-        ' several events, each handled on its own.
+        ' several events and is collected until its carriage return arrives.
         SerialPort.ReceivedBytesThreshold = 1
 
         InstructionsText = "1. Remove the Bluetooth module from the lane machine and plug in the power cable included with your module." & vbCr &
@@ -78,7 +79,13 @@ Public Class ChangePin
             SerialPort.Close()
         End If
         Application.DoEvents()
-        SerialPort.Open()
+        Try
+            SerialPort.Open()
+        Catch ex As Exception When TypeOf ex Is UnauthorizedAccessException OrElse TypeOf ex Is System.IO.IOException
+            Common.doBalloon(ex.Message, 4)
+            Exit Sub
+        End Try
+        mReceived = ""
         mAction = CurrentAction.Reading
         SerialPort.Write("PIN=?" + vbCr)
     End Sub
@@ -88,8 +95,12 @@ Public Class ChangePin
         Dim Ibox As InputBox = New InputBox("Enter 4 Digit PIN")
         Ibox.ShowDialog()
         If Ibox.InputResult = "" Then Exit Sub
-        If Ibox.InputResult.Length <> 4 Then
+        If Ibox.InputResult.Length <> 4 OrElse Not System.Text.RegularExpressions.Regex.IsMatch(Ibox.InputResult, "\A[0-9]{4}\z") Then
             Common.doBalloon("Must Enter a 4 Digit Number", 4)
+            Exit Sub
+        End If
+        If Not SerialPort.IsOpen Then
+            Common.doBalloon("Read Current PIN first", 4)
             Exit Sub
         End If
         mAction = CurrentAction.Writing
@@ -97,7 +108,7 @@ Public Class ChangePin
         SerialPort.Write("PIN=" + Ibox.InputResult + vbCr)
 
         Application.DoEvents()
-        mAction = CurrentAction.Reading
+        ' DataReceived switches to Reading once the reply to the write has come in.
         SerialPort.Write("PIN=?" + vbCr)
     End Sub
 
@@ -106,18 +117,30 @@ Public Class ChangePin
         Dim indata As String = ""
         Dim bytes As Integer
         bytes = SerialPort.BytesToRead
-        indata = SerialPort.ReadExisting
-        Dim CheckIndata As String = CheckForNumber(indata)
-        ' Only replies that arrive while a read is pending are shown, so the echo of a write does
-        ' not overwrite the result box.
-        If mAction = CurrentAction.Reading AndAlso CheckIndata <> "" Then
-            For I As Integer = 0 To CheckIndata.Length - 1
-                If Char.IsLetter(CheckIndata(I)) = True Then Exit Sub
-            Next
-            ' DataReceived runs on a worker thread, so the label is updated through Invoke on the
-            ' UI thread.
-            Invoke(Sub() ReadResult.Text = CheckIndata)
-        End If
+        mReceived = mReceived + SerialPort.ReadExisting
+        ' A reply is handled once its carriage return has arrived.
+        Dim EndOfReply As Integer = mReceived.IndexOf(ControlChars.Cr)
+        Do While EndOfReply >= 0
+            indata = mReceived.Substring(0, EndOfReply + 1)
+            mReceived = mReceived.Substring(EndOfReply + 1)
+            EndOfReply = mReceived.IndexOf(ControlChars.Cr)
+            ' The first reply after a write belongs to the write and is not shown.
+            If mAction = CurrentAction.Writing Then
+                mAction = CurrentAction.Reading
+                Continue Do
+            End If
+            Dim CheckIndata As String = CheckForNumber(indata)
+            ' Only replies that arrive while a read is pending are shown, so the echo of a write does
+            ' not overwrite the result box.
+            If mAction = CurrentAction.Reading AndAlso CheckIndata <> "" Then
+                For I As Integer = 0 To CheckIndata.Length - 1
+                    If Char.IsLetter(CheckIndata(I)) = True Then Exit Sub
+                Next
+                ' DataReceived runs on a worker thread, so the label is updated through Invoke on the
+                ' UI thread.
+                Invoke(Sub() ReadResult.Text = CheckIndata)
+            End If
+        Loop
 
     End Sub
 
