@@ -104,22 +104,23 @@ Public Class Clock
         Dim Seconds As String = ""
         Dim WeekDay As String = ""
         Dim ClockArray(3) As String
+        Dim Moment As Date = Date.Now
 
         ' The last two digits of the year, so 2024 gives "24".
-        Year = Date.Now.Year.ToString.Substring(2, 2)
+        Year = Moment.Year.ToString.Substring(2, 2)
         ' Each field is zero-padded to two digits so that every register gets four digits, e.g.
         ' 9:05 gives "09" and "05".
-        If Date.Now.Month.ToString.Length() = 2 Then Month = Date.Now.Month.ToString Else Month = "0" & Date.Now.Month.ToString
-        Minutes = Date.Now.Minute.ToString
-        If Date.Now.Minute.ToString.Length() = 2 Then Minutes = Date.Now.Minute.ToString Else Minutes = "0" & Date.Now.Minute.ToString
-        Seconds = Date.Now.Second.ToString
-        If Date.Now.Second.ToString.Length() = 2 Then Seconds = Date.Now.Second.ToString Else Seconds = "0" & Date.Now.Second.ToString
-        If Date.Now.Day.ToString.Length() = 2 Then Day = Date.Now.Day.ToString Else Day = "0" & Date.Now.Day.ToString
-        Hour = Date.Now.Hour.ToString
-        If Date.Now.Hour.ToString.Length() = 2 Then Hour = Date.Now.Hour.ToString Else Hour = "0" & Date.Now.Hour.ToString
+        If Moment.Month.ToString.Length() = 2 Then Month = Moment.Month.ToString Else Month = "0" & Moment.Month.ToString
+        Minutes = Moment.Minute.ToString
+        If Moment.Minute.ToString.Length() = 2 Then Minutes = Moment.Minute.ToString Else Minutes = "0" & Moment.Minute.ToString
+        Seconds = Moment.Second.ToString
+        If Moment.Second.ToString.Length() = 2 Then Seconds = Moment.Second.ToString Else Seconds = "0" & Moment.Second.ToString
+        If Moment.Day.ToString.Length() = 2 Then Day = Moment.Day.ToString Else Day = "0" & Moment.Day.ToString
+        Hour = Moment.Hour.ToString
+        If Moment.Hour.ToString.Length() = 2 Then Hour = Moment.Hour.ToString Else Hour = "0" & Moment.Hour.ToString
         ' DayOfWeek names are culture-independent, and this maps them to 0=Sunday through
         ' 6=Saturday, as the screen label shows.
-        tmpString = Date.Now.DayOfWeek.ToString
+        tmpString = Moment.DayOfWeek.ToString
         Select Case tmpString
             Case "Sunday" : WeekDay = "00"
             Case "Monday" : WeekDay = "01"
@@ -173,9 +174,9 @@ Public Class Clock
 
 
 
-            txtMinSec.Text = mMinute & mSecond
-            txtDayHour.Text = mDay & mHour
-            txtYearMonth.Text = mYear & mMonth
+            txtMinSec.Text = mMinute.ToString("00") & mSecond.ToString("00")
+            txtDayHour.Text = mDay.ToString("00") & mHour.ToString("00")
+            txtYearMonth.Text = mYear.ToString("00") & mMonth.ToString("00")
 
             txtDayOfWeek.Text = CStr(mDayOfWeek)
 

@@ -184,54 +184,55 @@ Public Class ClockTC
         Dim tmpmonth, tmpmday, tmphour, tmpmin, tmpsec As String
         Dim day_num As String
         tmpmonth = "" : tmpmday = "" : tmphour = "" : tmpmin = "" : tmpsec = "" : day_num = ""
-        datastring = DateTime.Now.Year.ToString.Substring(2, 2)
+        Dim Moment As Date = DateTime.Now
+        datastring = Moment.Year.ToString.Substring(2, 2)
 
 
-        If DateTime.Now.Month.ToString.Length = 2 Then
-            tmpmonth = DateTime.Now.Month.ToString
+        If Moment.Month.ToString.Length = 2 Then
+            tmpmonth = Moment.Month.ToString
         Else
-            tmpmonth = "0" + DateTime.Now.Month.ToString
+            tmpmonth = "0" + Moment.Month.ToString
         End If
         datastring += tmpmonth
 
-        If DateTime.Now.Day.ToString.Length = 2 Then
-            tmpmday = DateTime.Now.Day.ToString
+        If Moment.Day.ToString.Length = 2 Then
+            tmpmday = Moment.Day.ToString
         Else
-            tmpmday = "0" + DateTime.Now.Day.ToString
+            tmpmday = "0" + Moment.Day.ToString
         End If
         datastring += tmpmday
 
 
-        tmphour = DateTime.Now.Hour.ToString
+        tmphour = Moment.Hour.ToString
 
-        If DateTime.Now.Hour.ToString.Length = 2 Then
-            tmphour = DateTime.Now.Hour.ToString
+        If Moment.Hour.ToString.Length = 2 Then
+            tmphour = Moment.Hour.ToString
         Else
-            tmphour = "0" + DateTime.Now.Hour.ToString
+            tmphour = "0" + Moment.Hour.ToString
         End If
         datastring += tmphour
 
-        tmpmin = DateTime.Now.Minute.ToString
+        tmpmin = Moment.Minute.ToString
 
-        If DateTime.Now.Minute.ToString.Length = 2 Then
-            tmpmin = DateTime.Now.Minute.ToString
+        If Moment.Minute.ToString.Length = 2 Then
+            tmpmin = Moment.Minute.ToString
         Else
-            tmpmin = "0" + DateTime.Now.Minute.ToString
+            tmpmin = "0" + Moment.Minute.ToString
         End If
         datastring += tmpmin
 
 
-        tmpsec = DateTime.Now.Second.ToString
-        If DateTime.Now.Second.ToString.Length = 2 Then
-            tmpsec = DateTime.Now.Second.ToString
+        tmpsec = Moment.Second.ToString
+        If Moment.Second.ToString.Length = 2 Then
+            tmpsec = Moment.Second.ToString
         Else
-            tmpsec = "0" + DateTime.Now.Second.ToString
+            tmpsec = "0" + Moment.Second.ToString
         End If
 
         datastring += tmpsec
 
         ' DayOfWeek.ToString gives the enum name, so these cases do not depend on culture.
-        Select Case DateTime.Now.DayOfWeek.ToString
+        Select Case Moment.DayOfWeek.ToString
             Case "Sunday"
                 day_num = "00"
             Case "Monday"
