@@ -71,7 +71,7 @@ Partial Public Class CustomSkipping
         SetValuesFromGrid(grdLefttoRight)
 
         Try
-            If CInt(grdLefttoRight.ActiveSheet.GetText(0, 1)) > 400 Then
+            If Math.Abs(CInt(grdLefttoRight.ActiveSheet.GetText(0, 5)) - CInt(grdLefttoRight.ActiveSheet.GetText(0, 4))) > 1 Then
                 lblSkipping.Text = "Condition Every Other Lane"
             Else
                 lblSkipping.Text = "Condition Every Other Pair"
@@ -105,7 +105,7 @@ Partial Public Class CustomSkipping
         SetValuesFromGrid(grdRightToLeft)
 
         Try
-            If CInt(grdRightToLeft.ActiveSheet.GetText(0, 1)) > 400 Then
+            If Math.Abs(CInt(grdRightToLeft.ActiveSheet.GetText(0, 5)) - CInt(grdRightToLeft.ActiveSheet.GetText(0, 4))) > 1 Then
                 lblSkipping.Text = "Condition Every Other Lane"
             Else
                 lblSkipping.Text = "Condition Every Other Pair"

@@ -55,11 +55,11 @@ Partial Public Class CustomSkipping
                 ' Only the direction that was just loaded can be saved.
                 mnuSaveLeftToRight.Enabled = True
                 mnuSaveRightToLeft.Enabled = False
-                ' The second cell of the first row decides the mode. Above 400 shows every other
-                ' lane; 400 or less, including exactly 400, shows every other pair. CInt throws if
-                ' that cell is empty or not numeric. The active mode's label is the one painted
+                ' The first row's From and To lanes decide the mode. Two or more lanes apart shows
+                ' every other lane; neighbours show every other pair. CInt throws if
+                ' a cell is empty or not numeric. The active mode's label is the one painted
                 ' LightYellow.
-                If CInt(grdLefttoRight.ActiveSheet.GetText(0, 1)) > 400 Then
+                If Math.Abs(CInt(grdLefttoRight.ActiveSheet.GetText(0, 5)) - CInt(grdLefttoRight.ActiveSheet.GetText(0, 4))) > 1 Then
                     'Picking mit Pair-Änderungen
                     btnSkip1Pair.BackColor = Drawing.Color.Transparent
                     btnSkip1Pair.ForeColor = Drawing.Color.White
@@ -96,7 +96,7 @@ Partial Public Class CustomSkipping
                 ' This mirrors the "L" branch with the two directions swapped.
                 mnuSaveLeftToRight.Enabled = False
                 mnuSaveRightToLeft.Enabled = True
-                If CInt(grdRightToLeft.ActiveSheet.GetText(0, 1)) > 400 Then
+                If Math.Abs(CInt(grdRightToLeft.ActiveSheet.GetText(0, 5)) - CInt(grdRightToLeft.ActiveSheet.GetText(0, 4))) > 1 Then
                     'Picking mit Pair-Änderungen
                     btnSkip1Pair.BackColor = Drawing.Color.Transparent
                     btnSkip1Pair.ForeColor = Drawing.Color.White
