@@ -224,6 +224,7 @@ Public Class GlbalLaneToLaneAdjustments
 #End Region
 
     Private Sub mOmron_ComError(ByVal sender As Object, ByVal e As OmronDriver131.Common.PlcComErrorEventArgs) Handles mOmron.ComError
+        Write_RightToLeft = False
         doBalloon("Check Connections.", 3)
     End Sub
     Private Sub mOmron_DataReceived(ByVal sender As Object, ByVal e As OmronDriver131.Common.PlcComEventArgs) Handles mOmron.DataReceived
