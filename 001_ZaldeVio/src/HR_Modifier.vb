@@ -92,6 +92,8 @@ Public Class HR_Modifier
                             Return False
                         End If
                     Next
+                Else
+                    Return False
                 End If
             Case 5
                 'examples 26.10
@@ -112,6 +114,11 @@ Public Class HR_Modifier
                         Return False
                     End If
                 Next
+            Case Else
+                ' Longer word numbers, for example "100.10", still need digits only and two after the dot.
+                If GetCharCountAfterDecimal(val) <> 2 OrElse Not val.Replace(".", "").All(AddressOf Char.IsDigit) Then
+                    Return False
+                End If
         End Select
         Return True
     End Function
@@ -173,7 +180,7 @@ Public Class HR_Modifier
                 ' Text-to-Integer conversion throws on non-numeric text but rounds fractions to
                 ' even, so "0.5" becomes 0 and "1.5" becomes 2.
                 iVal = txtValue.Text
-                If iVal < 0 Or iVal > 1 Then
+                If iVal < 0 Or iVal > 1 Or CDbl(txtValue.Text) <> iVal Then
                     doBalloon("Write Value must be a ZERO(0) or a ONE(1)", 8)
                     Exit Sub
                 End If

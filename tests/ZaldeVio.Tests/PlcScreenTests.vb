@@ -92,12 +92,16 @@ Public Class PlcScreenTests
                                    f.txtWriteAddress.Text = "0100"
                                    f.txtValue.Text = "1"
                                    f.btnWrite.PerformClick()
+                                   f.txtWriteAddress.Text = "12.10"
+                                   f.txtValue.Text = "0.7"
+                                   f.btnWrite.PerformClick()
                                    f.btnCancel.PerformClick()
                                End Sub)
         Click(Start().btnHR)
         Assert.Equal({"1", "0"}, reads)
         Assert.Equal("Incorrect Format of HR address", Said(2))
         Assert.StartsWith("Format Example", Said(3))
+        Assert.Equal("Write Value must be a ZERO(0) or a ONE(1)", Said(4))
         Assert.Equal("0000", Plc().ReadAny("H100")(0))
     End Sub
 
