@@ -41,8 +41,8 @@ Public Class IncDecInteger
     End Sub
 
     Private Sub btnPlus10_Click(sender As Object, e As EventArgs) Handles btnPlus10.Click
-        ' Steps only if the result stays below mMax: with mMax 50, 39 becomes 49 but 40 stays.
-        If Val >= (mMax - 10) Then Exit Sub
+        ' Steps only if the result does not pass mMax: with mMax 50, 40 becomes 50 but 41 stays.
+        If Val > (mMax - 10) Then Exit Sub
         If Val >= mMax Then Exit Sub
         Val += 10
         lblNumber.Text = Val.ToString
