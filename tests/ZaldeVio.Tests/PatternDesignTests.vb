@@ -447,10 +447,10 @@ Public Class PatternDesignTests
         p.Reverses.Add(5, 35, 4, 18, 0)   ' back 10.2 ft from 30
         Assert.Equal({40, 30}, p.Reverses.Cast(Of Jalmeria.LoadScreen).Select(Function(s) s.StartFootage))
         Assert.Equal(19.8!, p.Reverses(1).EndFootage)
-        ' A later row that would end past the distance shows where it would end; the first stops at the distance.
+        ' A row that would end past the distance stops at the distance, the first as the later ones.
         p.Forwards(0).Loads = 40
         Assert.Equal(40.0!, p.Forwards(0).EndFootage)
-        Assert.Equal(50.2!, p.Forwards(1).EndFootage)
+        Assert.Equal(40.0!, p.Forwards(1).EndFootage)
     End Sub
 
     <Fact>

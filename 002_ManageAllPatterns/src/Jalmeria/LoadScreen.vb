@@ -132,7 +132,11 @@ Namespace Jalmeria
                     'END = (start x 10 + ((speed x loads) x 17) / 12 ) / 10
                     ftpl = CType(Math.Truncate(CType((CType((((mSpeed * mLoads * 17) / 12)), Double)), [Decimal])), [Decimal])
                     endf = ((StartFootage * 10) + ftpl) / 10
-                    Return endf
+                    If endf > mPattern.Travel Then
+                        Return mPattern.Travel
+                    Else
+                        Return endf
+                    End If
                 End If
             Else
                 Return mEndFootage
