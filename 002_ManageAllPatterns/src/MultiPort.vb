@@ -130,8 +130,9 @@ Public Class MultiPort
     '           TCP
     Private Sub tcp_Receive(ar As IAsyncResult)
         If tcpClient.Client Is Nothing Then Return
+        Dim bytesread As Integer = -1
         Try
-            Dim bytesread = tcpClient.Client.EndReceive(ar)
+            bytesread = tcpClient.Client.EndReceive(ar)
             If bytesread > 0 Then
                 sb.Append(Encoding.ASCII.GetString(receiveBuffer, 0, bytesread))
                 RaiseEvent DataReceived()
@@ -142,8 +143,9 @@ Public Class MultiPort
             RaiseEvent ErrorReceived(ex.ToString())
         Finally
             Try
-                ' The next read is posted only while connected, so the loop stops after Close.
-                If tcpClient.Client IsNot Nothing And tcpClient.Connected Then
+                ' The next read is posted only while connected and the remote side has not closed,
+                ' so the loop stops after Close.
+                If bytesread <> 0 AndAlso tcpClient.Client IsNot Nothing AndAlso tcpClient.Connected Then
                     tcpClient.Client.BeginReceive(receiveBuffer, 0, receiveBuffer.Length, SocketFlags.None, New AsyncCallback(AddressOf tcp_Receive), Me)
                 End If
             Catch ex As System.Exception
