@@ -514,7 +514,7 @@ Public Class PLCTC
     Private Sub ProcessWriting(ByVal message As String)
         mEndCode = ""
         Try
-            mTimeOut.Enabled = True
+            mTimeOut.Enabled = False
             mMessage &= message
         Catch ex As Exception
             Throw ex
@@ -805,6 +805,8 @@ Public Class PLCTC
         If SerialPort.IsOpen Then
             SerialPort.Close()
         End If
+        mTimeOut.Enabled = False
+        mTimeOut.Dispose()
         ' After Dispose, IsPortOpen, Open and the read and write methods throw.
         SerialPort = Nothing
 
