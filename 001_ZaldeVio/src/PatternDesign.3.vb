@@ -37,7 +37,7 @@ Partial Public Class PatternDesign
         ' filled with 2. Returns the value in slot 29.
         Dim ScreenNumber As Integer = 0
         Dim Count As Integer
-        Array.Clear(CommonData.FStartStop, 0, 29)
+        Array.Clear(CommonData.FStartStop, 0, 30)
         Try
             ' Example: a screen from board 5 to board 30 is sent as 3 and 30. Only the start is
             ' shifted.
@@ -201,7 +201,7 @@ Partial Public Class PatternDesign
         ' 2, unused slots set to 2, and slot 29 or 0 returned.
         Dim ScreenNumber As Integer = 0
         Dim Count As Integer
-        Array.Clear(CommonData.RStartStop, 0, 29)
+        Array.Clear(CommonData.RStartStop, 0, 30)
         Try
             CommonData.RStartStop(0) = mPattern.Reverses.Item(0).Start - 2
             CommonData.RStartStop(1) = mPattern.Reverses.Item(0).Stop

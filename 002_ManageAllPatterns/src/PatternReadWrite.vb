@@ -349,7 +349,7 @@ Public Class PatternReadWrite
     ''' </summary>
     Private Function ForwardStartStopDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim iCount As Integer = 0
-        Array.Clear(CommonData.FStartStop, 0, 29)
+        Array.Clear(CommonData.FStartStop, 0, 30)
         Try
             CommonData.FStartStop(0) = mPattern.Forwards(0).Start - 2
             CommonData.FStartStop(1) = mPattern.Forwards(0).Stop
@@ -493,7 +493,7 @@ Public Class PatternReadWrite
     ''' </summary>
     Private Function ReverseStartStopDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim iCount As Integer = 0
-        Array.Clear(CommonData.RStartStop, 0, 29)
+        Array.Clear(CommonData.RStartStop, 0, 30)
         Try
             CommonData.RStartStop(0) = mPattern.Reverses(0).Start - 2
             CommonData.RStartStop(1) = mPattern.Reverses(0).Stop
