@@ -60,6 +60,7 @@ Partial Public Class PatternDesign
 
 
         C1Axis = Chart.ChartArea.AxisX
+        C1Axis.ValueLabels.Clear()
 
         ' Labels count up from 1 to 20 and then back down, so positions 21 to 39 read 19 to 1 and
         ' the axis is numbered from both edges toward position 20.
@@ -708,13 +709,14 @@ Partial Public Class PatternDesign
 
     Private Sub btnQuickOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuickOpen.Click
 
-        Dim oPop As New PopPatternList
-        oPop.ShowDialog()
-        ' An empty SelectedPattern means nothing was picked, and the current pattern stays loaded.
-        If oPop.SelectedPattern <> "" Then
-            mPatternPath = oPop.SelectedPattern
-            OpenPatternFromDropDown(mPatternPath)
-        End If
+        Using oPop As New PopPatternList
+            oPop.ShowDialog()
+            ' An empty SelectedPattern means nothing was picked, and the current pattern stays loaded.
+            If oPop.SelectedPattern <> "" Then
+                mPatternPath = oPop.SelectedPattern
+                OpenPatternFromDropDown(mPatternPath)
+            End If
+        End Using
 
     End Sub
 
