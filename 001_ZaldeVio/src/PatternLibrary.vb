@@ -46,6 +46,7 @@ Public Class PatternLibrary
 
     Private Sub PatList_SelectedIndexChanged(sender As Object, e As EventArgs) Handles PatList.SelectedIndexChanged
         Dim Pat As JalmeriaWebService.Pattern = PatList.SelectedItem
+        If Pat Is Nothing Then Exit Sub
         lblName.Text = Pat.Name
         lblForwardDistanceValue.Text = Pat.ForwardDistance.ToString
         lblReverseDistanceValue.Text = Pat.ReverseDistance.ToString
@@ -73,6 +74,7 @@ Public Class PatternLibrary
 
     Private Sub btnDownloadPDF_Click(sender As Object, e As EventArgs) Handles btnDownloadPDF.Click
         Dim Pat As JalmeriaWebService.Pattern = PatList.SelectedItem
+        If Pat Is Nothing Then Exit Sub
         Dim FileName As String = Pat.PDFFileName
         Dim PatternName As String = Pat.Name
 
@@ -106,6 +108,7 @@ Public Class PatternLibrary
 
     Private Sub btnDownloadTxtFile_Click(sender As Object, e As EventArgs) Handles btnDownloadTxtFile.Click
         Dim Pat As JalmeriaWebService.Pattern = PatList.SelectedItem
+        If Pat Is Nothing Then Exit Sub
         Dim FileName As String = Pat.KOSIFileName
         Dim PatternName As String = Pat.Name
 
