@@ -79,10 +79,11 @@ Public Class PatternList
             Dim strAllFiles() As String
             strAllFiles = Directory.GetFiles(mFolderPath)
             For Each FName As String In strAllFiles
+                If index > Patterns.GetUpperBound(0) Then ReDim Preserve Patterns(index)
                 Patterns(index) = FName
                 Dim n As Integer = FName.LastIndexOfAny({"\"c, "/"c}) + 1 ' Mono lists paths with "/"
                 Dim i As Integer = FName.LastIndexOf(".") + 1
-                If FName.Substring(i) = extension Then
+                If String.Equals(FName.Substring(i), extension, StringComparison.OrdinalIgnoreCase) Then
                     Dim PText As String = FName.Substring(n)
                     lstPatterns.Items.Add(PText)
                     index += 1
