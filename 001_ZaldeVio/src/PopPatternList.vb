@@ -46,7 +46,7 @@ Public Class PopPatternList
             strArray(index) = FName ' Store the full path of each file in the array.
             Dim n As Integer = FName.LastIndexOfAny({"\"c, "/"c}) + 1
             Dim i As Integer = FName.LastIndexOf(".") + 1
-            If FName.Substring(i) = "txt" Then
+            If String.Equals(FName.Substring(i), "txt", StringComparison.OrdinalIgnoreCase) Then
                 Dim PText As String = FName.Substring(n)
                 Dropdown.Items.Add(PText)
                 index += 1
