@@ -373,12 +373,16 @@ Partial Public Class StandardSkipping
         End If
     End Sub
     Private Sub mnuOpenLeftToRightFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpenLeftToRightFile.Click
+        Dim wasEnabled As Boolean = grdLeftToRight.Enabled
         Try
             grdLeftToRight.Enabled = True
             Dim pl As New PatternList(AppPath() & "LaneToLaneLR", "xml")
             pl.ShowDialog()
             ' Closing the list without a choice leaves the current grid and menus as they were.
-            If pl.FilePath = "" Then Exit Sub
+            If pl.FilePath = "" Then
+                grdLeftToRight.Enabled = wasEnabled
+                Exit Sub
+            End If
             OpenPatternFromFile(pl.FilePath, "L")
             grdLeftToRight.ActiveSheet.ActiveRowIndex = 0
             Call SelectRow(0, grdLeftToRight)
@@ -398,7 +402,7 @@ Partial Public Class StandardSkipping
             mnuDeleteRightToLeft.Enabled = False
             grdLeftToRight.ShowRow(0, 0, FarPoint.Win.Spread.VerticalPosition.Center)
         Catch ex As Exception
-
+            doBalloon("The pattern file could not be opened: " & ex.Message, 4)
         End Try
     End Sub
     Private Sub mnuOpenRightToLeftFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpenRightToLeftFile.Click
@@ -424,7 +428,7 @@ Partial Public Class StandardSkipping
             mnuDeleteRightToLeft.Enabled = True
             grdRightToLeft.ShowRow(0, 0, FarPoint.Win.Spread.VerticalPosition.Center)
         Catch ex As Exception
-
+            doBalloon("The pattern file could not be opened: " & ex.Message, 4)
         End Try
     End Sub
     Private Sub SaveLeftToRight() Handles mnuSaveLeftToRight.Click

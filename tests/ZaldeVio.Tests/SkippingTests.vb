@@ -110,6 +110,9 @@ Public Class SkippingTests
         Dim page As New StandardSkipping
         Using Host(page)
             Click(page.btnLeftToRight)
+            Pick("none")   ' the list closed without a pattern leaves the empty grid shut
+            page.mnuOpenLeftToRightFile.PerformClick()
+            Assert.False(page.grdLeftToRight.Enabled)
             page.mnuReadLeftToRight.PerformClick()
             Assert.True(Wait(Function() Said.Contains("Read Complete!")))
             Assert.Equal({"1", "2", "395"}, {page.lblStartLane.Text, page.lblEndLane.Text, page.lblStep1Value.Text})
