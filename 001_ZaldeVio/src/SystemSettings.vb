@@ -52,7 +52,7 @@ Public Class SystemSettings
     If mMain.WindowState = FormWindowState.Maximized Then
       mMain.WindowState = FormWindowState.Normal
       grdSettings.ZoomFactor = 1.0
-      Dim h As Integer = grdSettings.ActiveSheet.Rows(0).Height
+      Dim h As Integer = grdSettings.ActiveSheet.Rows.Default.Height
       For x As Integer = 0 To grdSettings.ActiveSheet.Rows.Count - 1
         grdSettings.ActiveSheet.Rows(x).Height = h
       Next

@@ -212,6 +212,8 @@ Namespace FarPoint.Win.Spread
             Me.sheet = sheet
             Me.isRows = isRows
             Me.baseSize = baseSize
+            [Default].Collection = Me
+            [Default].Index = -1
         End Sub
 
         Public ReadOnly Property [Default] As New Band
