@@ -89,8 +89,13 @@ Public Class mMain
         End Select
 
         If Not c Is Nothing Then
+            Dim oldControls(Controls.Count - 1) As Control
+            Controls.CopyTo(oldControls, 0)
             Controls.Clear()
             Controls.Add(c)
+            For Each oldControl As Control In oldControls
+                oldControl.Dispose()
+            Next
         End If
 
     End Sub
