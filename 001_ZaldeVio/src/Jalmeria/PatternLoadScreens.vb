@@ -316,9 +316,9 @@ Public Class PatternLoadScreens
 
             Dim i As Integer
             For i = Count - 1 To index + 1 Step -1
-                ' Later steps that end above their start or below 0 are dropped, walking backward
+                ' Later steps that end at or above their start or below 0 are dropped, walking backward
                 ' for the same reason as forward.
-                If Me(i).EndFootage > Me(i).StartFootage Or Me(i).EndFootage < 0 Then
+                If Me(i).EndFootage >= Me(i).StartFootage Or Me(i).EndFootage < 0 Then
                     Remove(i)
                 End If
             Next i

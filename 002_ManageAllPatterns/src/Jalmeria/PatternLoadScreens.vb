@@ -209,10 +209,12 @@ Public Class PatternLoadScreens
             ' rows now follow the new one. Forward rows need positive FeetTravel.
             For i As Integer = index To Me.List.Count - 1
                 If Me.Item(i).FeetTravel <= 0 Then
+                    Me.Remove(index)
                     Return "You Entered a value that caused a 0 load to be invalid, row will not be added"
                 End If
 
                 If (Me.Item(i).EndFootage >= mPattern.Travel) And (Me.Item(i).Loads <> 0) Then
+                    Me.Remove(index)
                     Return "You Entered a value that caused the oil pattern distance to be exceeded, row will not be added"
                 End If
             Next
@@ -255,10 +257,12 @@ Public Class PatternLoadScreens
 
                 ' In reverse, FeetTravel must be negative; zero or positive travel returns here.
                 If Me.Item(i).FeetTravel >= 0 Then
+                    Me.Remove(index)
                     Return "You Entered a value that caused a 0 load to be invalid, row will not be added"
                 End If
 
                 If (Me.Item(i).EndFootage < 0 Or ((Me.Item(i).EndFootage <= 0) And (Me.Item(i).Loads <> 0))) Then
+                    Me.Remove(index)
                     Return "You Entered a value that caused the return distance to be exceeded, row will not be added"
                 End If
             Next
@@ -369,7 +373,7 @@ Public Class PatternLoadScreens
             For i As Integer = Count - 1 To index + 1 Step -1
                 ' Reverse rows must end below their start and not below 0; later rows breaking
                 ' that are removed.
-                If Me.Item(i).EndFootage > Me.Item(i).StartFootage Or Me.Item(i).EndFootage < 0 Then
+                If Me.Item(i).EndFootage >= Me.Item(i).StartFootage Or Me.Item(i).EndFootage < 0 Then
                     '*** KEEP GOOD *** remove the screen that had invalid information
                     Me.Remove(i)
                 End If
