@@ -1730,7 +1730,7 @@ Public Class Pattern
     ' Board 20 is split between the two centre zones, with half its oil counted here, hence the
     ' divisor 4.5. Example: 100 on each of boards 16 to 20 gives (400 + 50) / 4.5 = 100.
     OneSixL20L = (LoadSectionF(16) + LoadSectionF(17) + LoadSectionF(18) + LoadSectionF(19) + LoadSectionF(20) / 2 + LoadSectionR(16) + LoadSectionR(17) + LoadSectionR(18) + LoadSectionR(19) + LoadSectionR(20) / 2) / 4.5
-    TwentySixteenR = (LoadSectionF(21) + LoadSectionF(22) + LoadSectionF(23) + LoadSectionF(20) + LoadSectionF(20) / 2 + LoadSectionR(21) + LoadSectionR(22) + LoadSectionR(23) + LoadSectionR(24) + LoadSectionR(20) / 2) / 4.5
+    TwentySixteenR = (LoadSectionF(21) + LoadSectionF(22) + LoadSectionF(23) + LoadSectionF(24) + LoadSectionF(20) / 2 + LoadSectionR(21) + LoadSectionR(22) + LoadSectionR(23) + LoadSectionR(24) + LoadSectionR(20) / 2) / 4.5
     FifteenEleven = (LoadSectionF(25) + LoadSectionF(26) + LoadSectionF(27) + LoadSectionF(28) + LoadSectionF(29) + LoadSectionR(25) + LoadSectionR(26) + LoadSectionR(27) + LoadSectionR(28) + LoadSectionR(29)) / 5
     TenSix = (LoadSectionF(30) + LoadSectionF(31) + LoadSectionF(32) + LoadSectionF(33) + LoadSectionF(34) + LoadSectionR(30) + LoadSectionR(31) + LoadSectionR(32) + LoadSectionR(33) + LoadSectionR(34)) / 5
     FiveTwo = (LoadSectionF(35) + LoadSectionF(36) + LoadSectionF(37) + LoadSectionF(38) + LoadSectionR(35) + LoadSectionR(36) + LoadSectionR(37) + LoadSectionR(38)) / 4
