@@ -59,7 +59,6 @@ Public Class SystemSettings
     Else
       mMain.WindowState = FormWindowState.Maximized
       grdSettings.ZoomFactor = 1.35
-      Dim h As Integer = grdSettings.ActiveSheet.Rows(0).Height
       For x As Integer = 0 To grdSettings.ActiveSheet.Rows.Count - 1
         grdSettings.ActiveSheet.Rows(x).Height = 25
       Next
