@@ -59,7 +59,7 @@ Partial Public Class CustomSkipping
                 ' every other lane; neighbours show every other pair. CInt throws if
                 ' a cell is empty or not numeric. The active mode's label is the one painted
                 ' LightYellow.
-                If Math.Abs(CInt(grdLefttoRight.ActiveSheet.GetText(0, 5)) - CInt(grdLefttoRight.ActiveSheet.GetText(0, 4))) > 1 Then
+                If SkipsOneLane(grdLefttoRight) Then
                     'Picking mit Pair-Änderungen
                     btnSkip1Pair.BackColor = Drawing.Color.Transparent
                     btnSkip1Pair.ForeColor = Drawing.Color.White
@@ -96,7 +96,7 @@ Partial Public Class CustomSkipping
                 ' This mirrors the "L" branch with the two directions swapped.
                 mnuSaveLeftToRight.Enabled = False
                 mnuSaveRightToLeft.Enabled = True
-                If Math.Abs(CInt(grdRightToLeft.ActiveSheet.GetText(0, 5)) - CInt(grdRightToLeft.ActiveSheet.GetText(0, 4))) > 1 Then
+                If SkipsOneLane(grdRightToLeft) Then
                     'Picking mit Pair-Änderungen
                     btnSkip1Pair.BackColor = Drawing.Color.Transparent
                     btnSkip1Pair.ForeColor = Drawing.Color.White

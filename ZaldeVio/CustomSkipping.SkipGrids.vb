@@ -71,7 +71,7 @@ Partial Public Class CustomSkipping
         SetValuesFromGrid(grdLefttoRight)
 
         Try
-            If Math.Abs(CInt(grdLefttoRight.ActiveSheet.GetText(0, 5)) - CInt(grdLefttoRight.ActiveSheet.GetText(0, 4))) > 1 Then
+            If SkipsOneLane(grdLefttoRight) Then
                 lblSkipping.Text = "Condition Every Other Lane"
             Else
                 lblSkipping.Text = "Condition Every Other Pair"
@@ -105,7 +105,7 @@ Partial Public Class CustomSkipping
         SetValuesFromGrid(grdRightToLeft)
 
         Try
-            If Math.Abs(CInt(grdRightToLeft.ActiveSheet.GetText(0, 5)) - CInt(grdRightToLeft.ActiveSheet.GetText(0, 4))) > 1 Then
+            If SkipsOneLane(grdRightToLeft) Then
                 lblSkipping.Text = "Condition Every Other Lane"
             Else
                 lblSkipping.Text = "Condition Every Other Pair"
@@ -134,6 +134,14 @@ Partial Public Class CustomSkipping
         lblNumberOfLanesInSkipPatternValue.Text = SkipVal.ToString
 
     End Sub
+
+    ''' <summary>
+    ''' True when the first row's From and To lanes are two or more apart (skip one lane); neighbours
+    ''' mean skip one pair. CInt throws if either cell is empty or not numeric.
+    ''' </summary>
+    Private Function SkipsOneLane(ByVal grd As FpSpread) As Boolean
+        Return Math.Abs(CInt(grd.ActiveSheet.GetText(0, 5)) - CInt(grd.ActiveSheet.GetText(0, 4))) > 1
+    End Function
 
     Private Sub SetGridSettings(ByVal g As SheetView)
 
