@@ -56,7 +56,7 @@ Partial Class InputBox
         Me.btnOK.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.btnOK.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.btnOK.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.Yes
+        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btnOK.FlatAppearance.BorderSize = 0
         Me.btnOK.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnOK.Font = New System.Drawing.Font("Segoe UI", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

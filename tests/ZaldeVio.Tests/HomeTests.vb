@@ -135,7 +135,8 @@ Public Class HomeTests
             Assert.Equal("40", ZaldeVio.My.MySettings.Default.Lanes)
             Answer(Of NumberPad)(Sub(pad)
                                      pad.txtResult.Text = ""
-                                     pad.btnOK.PerformClick()
+                                     pad.btnOK.PerformClick() ' ignored: the pad stays open
+                                     pad.btnCancel.PerformClick()
                                  End Sub)
             Click(page.btnCenterLanes)
             Assert.Equal("40", page.lblLaneCount.Text)

@@ -146,15 +146,19 @@ Public Class PatternDesignTests
             Click(page.btnFile)
             Assert.Equal({"Pattern Must Have a Name", "Pattern Saved"}, Said)
             Assert.Equal("TOWN", File.ReadAllLines(Folder & "THOUSE.txt")(1))
-            ' A new pattern given a blank name keeps the one shown.
+            ' OK on a blank name keeps the box open; a new pattern cancelled there keeps the one shown.
             Answer(Of FileMenu)(Sub(m) Click(m.btnNew))
+            Dim blankKeptOpen = False
             Answer(Of InputBox)(Sub(b)
                                     b.txtResult.Text = "  "
                                     Click(b.btnOK)
+                                    blankKeptOpen = b.DialogResult = DialogResult.None
+                                    Click(b.btnCancel)
                                 End Sub)
             Click(page.btnFile)
             Answer(Of FileMenu)(Sub(m) Click(m.btnDelete))
             Click(page.btnFile)
+            Assert.True(blankKeptOpen)
             Assert.False(File.Exists(Folder & "THOUSE.txt"))
             Assert.Equal("None", ZaldeVio.My.MySettings.Default.LastPatternOpened)
             Assert.Equal("New Pattern", page.lblPatternName.Text)
