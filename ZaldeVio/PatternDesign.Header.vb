@@ -85,6 +85,7 @@ Partial Public Class PatternDesign
             If Result = DialogResult.Yes Then
                 ' An empty error string means the pattern passed validation.
                 If PatternError = "" Then
+                    If Not SavePattern(True) Then Return False
                 Else
                     ' A pattern with errors blocks leaving, and OpenNextPattern keeps its previous
                     ' value.
@@ -101,7 +102,7 @@ Partial Public Class PatternDesign
                 OpenNextPattern = True
                 Return True
             End If
-            ' Reached when Yes is chosen and the pattern is valid.
+            ' Reached when Yes is chosen and the pattern is valid and saved.
             Return True
         Else
         End If
