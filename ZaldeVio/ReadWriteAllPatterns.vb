@@ -3,8 +3,8 @@ Imports System.Threading
 
 Public Class ReadWriteAllPatterns
     ''' <summary>
-    ''' Holds the dataset opened from a file. Only the write path reads it, and mDS is kept separate
-    ''' for the save path.
+    ''' Holds the dataset opened from a file. Only the write path reads it. mDS is the save path's
+    ''' dataset, from the last read or the opened file, whichever the grid shows.
     ''' </summary>
     Dim ds As DataSet = Nothing
     Dim mDS As DataSet
@@ -219,6 +219,7 @@ Public Class ReadWriteAllPatterns
             ds = Nothing
             ds = New DataSet
             ds.ReadXml(dlg.FileName)
+            mDS = ds
             grd.Sheets(0).DataSource = ds.Tables("Data")
             SetColWidth()
 

@@ -119,6 +119,15 @@ Public Class ReadWriteAllPatternsTests
         Click(page.btnOpen)
         Assert.Equal("LAST", page.grd.ActiveSheet.GetText(1, 15))
         Assert.True(page.btnWrite.Enabled)
+        ' Save with no read writes the opened file again.
+        Dim copy = IO.Path.Combine(IO.Path.GetTempPath(), "trw-copy.patt")
+        IO.File.Delete(copy)
+        Answer(Of MyMessageBox)(Sub(b) b.btnOK.PerformClick())
+        AnswerFile(copy)
+        Click(page.btnSave)
+        Dim saved As New DataSet
+        saved.ReadXml(copy)
+        Assert.Equal("LAST", saved.Tables("Data").Rows(1)("Slot15"))
 
         Answer(Of MyMessageBox)(Sub(b) b.btnOK.PerformClick())
         Click(page.btnWrite)
