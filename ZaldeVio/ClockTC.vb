@@ -113,7 +113,7 @@ Public Class ClockTC
         Me.Invoke(New MyDelegate(Sub() txtMinSec.Text = mMinute.ToString("00") & mSecond.ToString("00")))
         Me.Invoke(New MyDelegate(Sub() txtDayHour.Text = mDay.ToString("00") & mHour.ToString("00")))
         Me.Invoke(New MyDelegate(Sub() txtYearMonth.Text = mYear.ToString("00") & mMonth.ToString("00")))
-        Me.Invoke(New MyDelegate(Sub() txtDayOfWeek.Text = GetDayOfWeekNumber(mMonth.ToString & "/" & mDay.ToString & "/" & mYear.ToString)))
+        Me.Invoke(New MyDelegate(Sub() txtDayOfWeek.Text = GetDayOfWeekNumber(Date.ParseExact(mMonth.ToString & "/" & mDay.ToString & "/" & mYear.ToString("00"), "M/d/yy", Globalization.CultureInfo.InvariantCulture))))
 
     End Sub
 
@@ -123,7 +123,7 @@ Public Class ClockTC
     ''' it returns the Integer default, 0.
     ''' </summary>
     Private Function GetDayOfWeekNumber(dateVal As Date) As Integer
-        Dim shortName As String = dateVal.ToString("ddd")
+        Dim shortName As String = dateVal.ToString("ddd", Globalization.CultureInfo.InvariantCulture)
         Select Case shortName
             Case "Sun"
                 Return 0

@@ -127,6 +127,29 @@ Public Class PlcScreenTests
         Click(Start().btnClock)
         Assert.Equal({New Date(2020, 1, 2).ToLongDateString, Date.Now.ToLongDateString}, machine)
         Assert.Equal({"Clock Set Successful"}, Said)
+
+        ' In a day-first culture with other day names, 13 January 2020 still reads as 1, Monday.
+        written = False
+        setup = New PLCTC("127.0.0.1")
+        AddHandler setup.AfterWriteDone, Sub() written = True
+        setup.Open()
+        setup.ReadWriteClock(1, "20011303040501")
+        Assert.True(Wait(Function() written))
+        setup.Close()
+        Dim dayOfWeek = ""
+        Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Answer(Of ClockTC)(Sub(f)
+                                   f.btnRead.PerformClick()
+                                   Wait(Function() f.txtDayOfWeek.Text <> "")
+                                   dayOfWeek = f.txtDayOfWeek.Text
+                                   Click(f.CloseBox)
+                               End Sub)
+            Click(Start().btnClock)
+        Finally
+            Globalization.CultureInfo.DefaultThreadCurrentCulture = Nothing
+        End Try
+        Assert.Equal("1", dayOfWeek)
     End Sub
 
     <Fact>
