@@ -665,6 +665,7 @@ Partial Public Class PatternDesign
 
         ' The old workbook is deleted first so SaveAs writes a fresh file.
         Book.SaveAs(Common.AppPath & "MyReport.xlsx")
+        bm.Dispose()
 
 
         Dim pdfconverter As New Syncfusion.ExcelToPdfConverter.ExcelToPdfConverter(Common.AppPath & "MyReport.xlsx")
