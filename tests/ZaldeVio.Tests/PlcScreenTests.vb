@@ -105,14 +105,19 @@ Public Class PlcScreenTests
         Assert.Equal("0000", Plc().ReadAny("H100")(0))
     End Sub
 
-    <Fact>
-    Public Sub ClockSetting_ReadsTheMachineClock_SetsItFromThePCAndReadsItBack()
+    ''' <summary>Sets the PLC's clock to YYMMDDhhmmss plus a two-digit day of week.</summary>
+    Private Shared Sub SetMachineClock(data As String)
         Dim setup As New PLCTC("127.0.0.1"), written = False
         AddHandler setup.AfterWriteDone, Sub() written = True
         setup.Open()
-        setup.ReadWriteClock(1, "20010203040504")
+        setup.ReadWriteClock(1, data)
         Assert.True(Wait(Function() written))
         setup.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ClockSetting_ReadsTheMachineClock_SetsItFromThePCAndReadsItBack()
+        SetMachineClock("20010203040504")
         Dim machine As New List(Of String)
         Answer(Of ClockTC)(Sub(f)
                                Dim before = f.lblMDate.Text
@@ -129,13 +134,7 @@ Public Class PlcScreenTests
         Assert.Equal({"Clock Set Successful"}, Said)
 
         ' In a day-first culture with other day names, 13 January 2020 still reads as 1, Monday.
-        written = False
-        setup = New PLCTC("127.0.0.1")
-        AddHandler setup.AfterWriteDone, Sub() written = True
-        setup.Open()
-        setup.ReadWriteClock(1, "20011303040501")
-        Assert.True(Wait(Function() written))
-        setup.Close()
+        SetMachineClock("20011303040501")
         Dim dayOfWeek = ""
         Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("de-DE")
         Try

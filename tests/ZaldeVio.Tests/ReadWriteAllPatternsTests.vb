@@ -40,6 +40,18 @@ Public Class ReadWriteAllPatternsTests
         timer.Start()
     End Sub
 
+    ''' <summary>Saves the grid through Save All Patterns (answering Yes) to a temp file and reads the file back.</summary>
+    Private Shared Function SaveAndReadBack(page As ReadWriteAllPatterns, name As String) As DataTable
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), name)
+        IO.File.Delete(path)
+        Answer(Of MyMessageBox)(Sub(b) b.btnOK.PerformClick())
+        AnswerFile(path)
+        Click(page.btnSave)
+        Dim ds As New DataSet
+        ds.ReadXml(path)
+        Return ds.Tables("Data")
+    End Function
+
     ''' <summary>Sends a pattern to a slot through the library, as the page's write does.</summary>
     Private Shared Sub Send(slot As Integer, lines As String())
         Dim p As New ManageAllPatterns.Pattern
@@ -83,14 +95,7 @@ Public Class ReadWriteAllPatternsTests
             ' Slot 2 has no screens: its column keeps none of slot 1's second forward row.
             Assert.Equal("", sheet.GetText(15, 2))
 
-            Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "trw-read.patt")
-            IO.File.Delete(path)
-            Answer(Of MyMessageBox)(Sub(b) b.btnOK.PerformClick())
-            AnswerFile(path)
-            Click(page.btnSave)
-            Dim ds As New DataSet
-            ds.ReadXml(path)
-            Assert.Equal("40", ds.Tables("Data").Rows(12)("Slot15"))
+            Assert.Equal("40", SaveAndReadBack(page, "trw-read.patt").Rows(12)("Slot15"))
         End Using
     End Sub
 
@@ -120,14 +125,7 @@ Public Class ReadWriteAllPatternsTests
         Assert.Equal("LAST", page.grd.ActiveSheet.GetText(1, 15))
         Assert.True(page.btnWrite.Enabled)
         ' Save with no read writes the opened file again.
-        Dim copy = IO.Path.Combine(IO.Path.GetTempPath(), "trw-copy.patt")
-        IO.File.Delete(copy)
-        Answer(Of MyMessageBox)(Sub(b) b.btnOK.PerformClick())
-        AnswerFile(copy)
-        Click(page.btnSave)
-        Dim saved As New DataSet
-        saved.ReadXml(copy)
-        Assert.Equal("LAST", saved.Tables("Data").Rows(1)("Slot15"))
+        Assert.Equal("LAST", SaveAndReadBack(page, "trw-copy.patt").Rows(1)("Slot15"))
 
         Answer(Of MyMessageBox)(Sub(b) b.btnOK.PerformClick())
         Click(page.btnWrite)
